@@ -1,0 +1,216 @@
+Option Strict Off
+
+Imports System
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Shared by CheckBox1 and CheckBox3 so that at most one of them stays checked. Either one
+    ''' being checked disables NumericUpDown1 and NumericUpDown4.
+    ''' </summary>
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged, CheckBox3.CheckedChanged
+        If CheckBox1.Checked = True And CheckBox3.Checked = True Then
+            ' Each assignment here raises CheckedChanged again and re-enters this handler. After
+            ' the last step the sender is checked and both inputs are disabled.
+            CheckBox1.Checked = False
+            CheckBox3.Checked = False
+            ' This is a late-bound call on Object, so it relies on Option Strict Off. Both senders
+            ' are CheckBoxes.
+            sender.Checked = True
+        ElseIf CheckBox1.Checked = True Or CheckBox3.Checked = True Then
+            NumericUpDown1.Enabled = False
+            NumericUpDown4.Enabled = False
+        Else
+            NumericUpDown1.Enabled = True
+            NumericUpDown4.Enabled = True
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' CheckBox2 alone controls NumericUpDown2 and NumericUpDown3.
+    ''' </summary>
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        If CheckBox2.Checked Then
+            NumericUpDown2.Enabled = False
+            NumericUpDown3.Enabled = False
+        Else
+            NumericUpDown2.Enabled = True
+            NumericUpDown3.Enabled = True
+        End If
+    End Sub
+
+
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        ' The base call raises Load first, so these positions override anything set in Load
+        ' handlers.
+        MyBase.OnLoad(e)
+        'Menu設置
+        MenuStrip1.Location = New Point(0, 0)
+        ' ToolStripCalc at x=203 shares the y=24 row with ToolStripFile, just below the menu.
+        ToolStripFile.Location = New Point(3, 24)
+        ToolStripGraph.Location = New Point(0, 3)
+        ToolStripCalc.Location = New Point(203, 24)
+    End Sub
+
+    ''' <summary>
+    ''' Every field type must stay serializable for binary serialization to succeed. Spectrum and
+    ''' its nested structures carry the attribute.
+    ''' </summary>
+    <Serializable()> Private Structure Proj
+        Public Data() As Spectrum
+        Public Plotorder()() As Int32
+        Public AXLog(,)() As Double
+    End Structure
+
+
+    Protected Overrides Sub OnClosed(ByVal e As EventArgs)
+        MyBase.OnClosed(e)
+
+        ' Writes the current tool strip layout to user settings for this form.
+        ToolStripManager.SaveSettings(Me)
+
+    End Sub
+
+    Private Sub ToolStripAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripAbout.Click
+        ' Without Manual, the Left and Top values below are ignored when the dialog opens.
+        AboutBox1.StartPosition = FormStartPosition.Manual
+        ' Centres the box over this form. For Left=100, Width=800 and an about width of 400, this
+        ' gives 100+(800-400)\2=300.
+        AboutBox1.Left = Left + (Width - AboutBox1.Width) \ 2
+        AboutBox1.Top = Top + (Height - AboutBox1.Height) \ 2
+        ' The owner keeps the dialog above this form.
+        AboutBox1.Owner = Me
+        AboutBox1.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripExit.Click
+        Close()
+    End Sub
+
+End Class
+
+''' <summary>
+''' Group box showing a spectrum's name, resolution and point count as label pairs.
+''' </summary>
+Public Class infoBox
+    Inherits GroupBox
+    Public label1 As Label
+    Public label2 As Label
+    Public label3 As Label
+    Public labelName As Label
+    Public labelRes As Label
+    Public labelPts As Label
+
+    Private NName As String
+
+    Private p As Integer
+
+    Private r As Double
+
+    Public Sub New()
+        SuspendLayout()
+
+        Text = "Info."
+        Location = New Point(220, 0)
+        Width = 152
+        Height = 76
+
+        label1 = New Label()
+        With label1
+            .Location = New Point(15, 18)
+            .Width = 60
+            .Height = 14
+            .Text = "Name"
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(label1)
+
+        label2 = New Label()
+        With label2
+            .Location = New Point(15, 34)
+            .Width = 60
+            .Height = 14
+            .Text = "Resolution"
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(label2)
+
+        label3 = New Label()
+        With label3
+            .Location = New Point(15, 50)
+            .Width = 60
+            .Height = 14
+            .Text = "Points"
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(label3)
+
+        labelName = New Label()
+        With labelName
+            .Location = New Point(80, 18)
+            .Width = 60
+            .Height = 14
+            .Text = ""
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(labelName)
+
+        labelRes = New Label()
+        With labelRes
+            .Location = New Point(80, 34)
+            .Width = 60
+            .Height = 14
+            .Text = ""
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(labelRes)
+
+        labelPts = New Label()
+        With labelPts
+            .Location = New Point(80, 50)
+            .Width = 60
+            .Height = 14
+            .Text = ""
+            .TextAlign = ContentAlignment.MiddleRight
+        End With
+        Controls.Add(labelPts)
+
+        ' False skips an immediate layout pass. The fixed positions need none.
+        ResumeLayout(False)
+    End Sub
+
+    Public Property NodeName() As String
+        Set(ByVal value As String)
+            NName = value
+            labelName.Text = NName
+        End Set
+        Get
+            Return NName
+        End Get
+    End Property
+
+    Public Property pts() As Integer
+        Set(ByVal value As Integer)
+            p = value
+            ' All-'#' pattern: 0 displays as an empty label, not "0".
+            labelPts.Text = Format(p, "########")
+        End Set
+        Get
+            Return p
+        End Get
+    End Property
+
+    Public Property res() As Double
+        Set(ByVal value As Double)
+            r = value
+            ' Rounds to at most four decimals, with at least one integer digit. For example,
+            ' 0.123456 gives "0.1235".
+            labelRes.Text = Format(r, "###0.####")
+        End Set
+        Get
+            Return r
+        End Get
+    End Property
+End Class
