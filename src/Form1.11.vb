@@ -9,11 +9,6 @@ Partial Public Class Form1
 #Region " Vars and Functions "
 
 
-    ''' <summary>
-    ''' Zoom history per tab: AXLog(tab, k) holds Xmin, Xmax, Ymin and Ymax for k = 0 to 3, and the
-    ''' last entry is the current view.
-    ''' </summary>
-    Private AXLog(,)() As Double
 
 #End Region
 

@@ -1,7 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim AXLog(,)() As Double
 
 #Region "Subs used in plotting the data"
     Private Sub FT(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFT.Click, TSButtonFT.Click

@@ -52,6 +52,8 @@ Partial Public Class Form1
         ToolStripFile.Location = New Point(3, 24)
         ToolStripGraph.Location = New Point(0, 3)
         ToolStripCalc.Location = New Point(203, 24)
+        ' Mono sizes a tool strip panel for one row only; the second row needs room of its own.
+        ToolStripContainer1.TopToolStripPanel.MinimumSize = New Size(0, ToolStripFile.Bottom)
     End Sub
 
     ''' <summary>

@@ -5,7 +5,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "declare class level variables"
-    Dim AXLog(,)() As Double
 #End Region
 
     Private Sub MakeDataIcon()

@@ -3,7 +3,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim AXLog(,)() As Double
 
 Private Function TDDFileLoad(ByVal filename As String) As TDD
     Dim linesize As Integer
