@@ -146,6 +146,12 @@ Partial Public Class Dialog2
 
         My.Settings.Print_Date = CheckBox15.Checked
 
+        My.Settings.nk_initn = TextBox26.Text
+        My.Settings.nk_initk = TextBox25.Text
+        My.Settings.nk_thickness = TextBox24.Text
+        My.Settings.nk_syuusoku = TextBox27.Text
+        My.Settings.nk_reflect = NumericUpDown7.Value
+
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -163,7 +169,7 @@ Partial Public Class Dialog2
     ''' Fills the controls from My.Settings. Fonts, colours and numeric ranges are read directly
     ''' from the stored values.
     ''' </summary>
-    Private Sub Dialog2_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Dialog2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         TextBox1.Text = My.Settings.File_LHeader
 
         TextBox2.Text = My.Settings.File_StartupPath
@@ -303,7 +309,7 @@ Partial Public Class Dialog2
     ''' <summary>
     ''' Lets the user pick the default folder. TextBox2 changes only when the browser returns OK.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim FBD As New FolderBrowserDialog
         FBD.Description = "Default Path"
         FBD.SelectedPath = (5)
@@ -314,5 +320,34 @@ Partial Public Class Dialog2
         FBD.Dispose()
     End Sub
 
+
+    ''' <summary>
+    ''' Each font button opens a FontDialog on its sample label's font; OK gives the label the
+    ''' chosen font, which OK_Button_Click stores.
+    ''' </summary>
+    Private Sub FontButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click, Button11.Click, Button12.Click, Button13.Click
+        Dim sample As Label = Label33
+        If sender Is Button11 Then sample = Label34
+        If sender Is Button12 Then sample = Label35
+        If sender Is Button13 Then sample = Label32
+        Dim FD As New FontDialog
+        FD.Font = sample.Font
+        If FD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            sample.Font = FD.Font
+        End If
+        FD.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Each colour button opens a ColorDialog on its BackColor and takes the chosen colour.
+    ''' </summary>
+    Private Sub ColorButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click
+        Dim CD As New ColorDialog
+        CD.Color = sender.BackColor
+        If CD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            sender.BackColor = CD.Color
+        End If
+        CD.Dispose()
+    End Sub
 
 End Class

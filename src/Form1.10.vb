@@ -69,7 +69,7 @@ Partial Public Class Form1
             If Math.Min(startx, currentx) > xmin Then
                 ' Drag edge to sample index; assigning the Double to an Integer rounds to the
                 ' nearest. Example: tMin 0, res 0.5, edge 3.2 gives 6.4, so sample 6. A left edge
-                ' before the data clamps to 0.
+                ' before the data clamps to 0, a right edge past it to the last sample.
                 lown = (Math.Min(startx, currentx) - xmin) / xres
             Else
                 lown = 0
@@ -77,7 +77,7 @@ Partial Public Class Form1
             If Math.Max(startx, currentx) < xmax Then
                 highn = (Math.Max(startx, currentx) - xmin) / xres
             Else
-                highn = halfn
+                highn = Data(TreeView1.SelectedNode.Tag).TDData.intensity.GetUpperBound(0)
             End If
             If lown <> highn Then
                 ymin = Data(TreeView1.SelectedNode.Tag).TDData.intensity(lown)

@@ -340,7 +340,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Shifts every phase value by one full turn in the unit currently set.
     ''' </summary>
-    Private Sub PhaseUP(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PhaseUP(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonPhaseUP.Click
         Dim ID As Integer = TreeView1.SelectedNode.Tag
         For j = 0 To Data(ID).FTData.phase.GetUpperBound(0)
             If My.Settings.FT_rad = True Then
@@ -352,7 +352,7 @@ Partial Public Class Form1
         graph(2).Refresh()
     End Sub
 
-    Private Sub PhaseDown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PhaseDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonPhaseDown.Click
         Dim ID As Integer = TreeView1.SelectedNode.Tag
         For j = 0 To Data(ID).FTData.phase.GetUpperBound(0)
             If My.Settings.FT_rad = True Then

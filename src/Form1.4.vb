@@ -90,16 +90,6 @@ Partial Public Class Form1
         SplitContainer5.Panel2.Controls.Add(graph4)
         SplitContainer6.Panel2.Controls.Add(graph5)
 
-        ' A file passed as the first argument, for example when the tool is started from a .tds
-        ' file, is loaded before the form is shown.
-        cmd = Environment.GetCommandLineArgs()
-        If cmd.Length > 1 Then
-            If Path.GetExtension(cmd(1)) = ".tds" Then
-                LoadFromBinaryFile(cmd(1))
-            End If
-        End If
-
-
         ' All graphs and side boxes start disabled.
         For i = 0 To 5
 
@@ -112,6 +102,16 @@ Partial Public Class Form1
         StatusLabel1.Text = ""
 
         Call Parameter_Set()
+
+        ' A file passed as the first argument, for example when the tool is started from a .tds
+        ' file, is loaded before the form is shown, after the graphs are reset and the colours
+        ' set, so that the shown tab stays enabled and the nodes coloured.
+        cmd = Environment.GetCommandLineArgs()
+        If cmd.Length > 1 Then
+            If Path.GetExtension(cmd(1)) = ".tds" Then
+                LoadFromBinaryFile(cmd(1))
+            End If
+        End If
 
     End Sub
 #End Region

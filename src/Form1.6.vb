@@ -432,12 +432,12 @@ Private Sub TDFileSave(ByVal filename As String, ByVal datano As Integer)
         Dim writer As New IO.StreamWriter(filename, False, enc)
 
         Using writer
-            ' Header lines are written only when File_Comment is set, each prefixed with
-            ' File_LHeader so the loaders read them back as comments.
+            ' Header lines are written only when File_Comment is set, each prefixed with the
+            ' output header character File_SHeader.
             If My.Settings.File_Comment Then
                 Dim s As New IO.StringReader(Data(datano).TDData.header)
                 While s.Peek() > -1
-                    writer.Write(My.Settings.File_LHeader & s.ReadLine() & System.Environment.NewLine)
+                    writer.Write(My.Settings.File_SHeader & s.ReadLine() & System.Environment.NewLine)
                 End While
                 s.Close()
             End If
@@ -466,7 +466,7 @@ Private Sub FTFileSave(ByVal filename As String, ByVal datano As Integer)
             If My.Settings.File_Comment Then
                 Dim s As New IO.StringReader(Data(datano).FTData.header)
                 While s.Peek() > -1
-                    writer.Write(My.Settings.File_LHeader & s.ReadLine() & System.Environment.NewLine)
+                    writer.Write(My.Settings.File_SHeader & s.ReadLine() & System.Environment.NewLine)
                 End While
                 s.Close()
             End If
@@ -498,7 +498,7 @@ Private Sub ABFileSave(ByVal filename As String, ByVal datano As Integer)
             If My.Settings.File_Comment Then
                 Dim s As New IO.StringReader(Data(datano).ABData.header)
                 While s.Peek() > -1
-                    writer.Write(My.Settings.File_LHeader & s.ReadLine() & System.Environment.NewLine)
+                    writer.Write(My.Settings.File_SHeader & s.ReadLine() & System.Environment.NewLine)
                 End While
                 s.Close()
             End If

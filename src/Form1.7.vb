@@ -14,12 +14,12 @@ Partial Public Class Form1
         Try
             Using filewrite As New System.IO.StreamWriter(filename, False, enc)
 
-                ' Each header line gets the File_LHeader prefix so it is set apart from the
+                ' Each header line gets the File_SHeader prefix so it is set apart from the
                 ' numeric rows.
                 If My.Settings.File_Comment = True Then
                     Dim SR As New StringReader(Data(datano).NKData.header)
                     Do While SR.Peek > -1
-                        filewrite.Write(My.Settings.File_LHeader & SR.ReadLine() & System.Environment.NewLine)
+                        filewrite.Write(My.Settings.File_SHeader & SR.ReadLine() & System.Environment.NewLine)
                     Loop
                     SR.Close()
                 End If
