@@ -25,6 +25,14 @@ Partial Public Class Form1
         Dim ps As Font
         Dim ifo As Integer
 
+        ' Mono's printer graphics place text in points while lines follow the page unit. Drawing
+        ' in points scaled to hundredths of an inch puts both where they belong (text prints a
+        ' little smaller). The preview needs no such help.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not sender.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
+
         rightpos = e.MarginBounds.Right
         bottompos = e.MarginBounds.Bottom
         leftpos = e.MarginBounds.Left
