@@ -178,9 +178,9 @@ Partial Public Class Form1
                 Case 2
                     fdata(((i - start) * 2)) = tddata.intensity(i) * (1 - ((i - start) / range))
                 Case 3
-                    fdata(((i - start) * 2)) = tddata.intensity(i) * (0.42 + ((Math.Cos((Math.PI * (i - start)) / range)) * 0.5) - ((Math.Cos((2 * Math.PI * (i - start)) / range)) * 0.08))
+                    fdata(((i - start) * 2)) = tddata.intensity(i) * (0.42 + ((Math.Cos((Math.PI * (i - start)) / range)) * 0.5) + ((Math.Cos((2 * Math.PI * (i - start)) / range)) * 0.08))
                 Case 4
-                    fdata(((i - start) * 2)) = tddata.intensity(i) * (0.42323 + ((Math.Cos((Math.PI * (i - start)) / range)) * 0.49755) - ((Math.Cos((2 * Math.PI * (i - start)) / range)) * 0.07922))
+                    fdata(((i - start) * 2)) = tddata.intensity(i) * (0.42323 + ((Math.Cos((Math.PI * (i - start)) / range)) * 0.49755) + ((Math.Cos((2 * Math.PI * (i - start)) / range)) * 0.07922))
                 Case 5
                     fdata(((i - start) * 2)) = tddata.intensity(i) * (0.54 + ((Math.Cos((Math.PI * (i - start)) / range)) * 0.46))
                 Case 6

@@ -507,24 +507,24 @@ Partial Public Class Form1
                         Else
                             If TDD.intensity.GetUpperBound(0) = pos And TDD.res = TDD_Avg.res Then
                                 If My.Settings.MultiLoad_APP = True And My.Settings.MultiLoad_APPH = True Then
-                                    If p0 - TDD_Avg.Maxpos >= 0 Then
-                                        For i As Integer = 0 To TDD.intensity.GetUpperBound(0) - p0 + TDD_Avg.Maxpos
-                                            TDD_Avg.intensity(i + p0 - TDD_Avg.Maxpos) += TDD.intensity(i)
+                                    If p0 - TDD.Maxpos >= 0 Then
+                                        For i As Integer = 0 To TDD.intensity.GetUpperBound(0) - p0 + TDD.Maxpos
+                                            TDD_Avg.intensity(i + p0 - TDD.Maxpos) += TDD.intensity(i)
                                         Next
                                     Else
-                                        For i As Integer = p0 - TDD_Avg.Maxpos To TDD.intensity.GetUpperBound(0)
-                                            TDD_Avg.intensity(i - p0 + TDD_Avg.Maxpos) += TDD.intensity(i)
+                                        For i As Integer = TDD.Maxpos - p0 To TDD.intensity.GetUpperBound(0)
+                                            TDD_Avg.intensity(i + p0 - TDD.Maxpos) += TDD.intensity(i)
                                         Next
                                     End If
 
                                 ElseIf My.Settings.MultiLoad_APP = True And My.Settings.MultiLoad_APPH = False Then
-                                    If p0 - TDD_Avg.Minpos >= 0 Then
-                                        For i As Integer = 0 To TDD.intensity.GetUpperBound(0) - p0 + TDD_Avg.Minpos
-                                            TDD_Avg.intensity(i + p0 - TDD_Avg.Minpos) += TDD.intensity(i)
+                                    If p0 - TDD.Minpos >= 0 Then
+                                        For i As Integer = 0 To TDD.intensity.GetUpperBound(0) - p0 + TDD.Minpos
+                                            TDD_Avg.intensity(i + p0 - TDD.Minpos) += TDD.intensity(i)
                                         Next
                                     Else
-                                        For i As Integer = p0 - TDD_Avg.Minpos To TDD.intensity.GetUpperBound(0)
-                                            TDD_Avg.intensity(i - p0 + TDD_Avg.Minpos) += TDD.intensity(i)
+                                        For i As Integer = TDD.Minpos - p0 To TDD.intensity.GetUpperBound(0)
+                                            TDD_Avg.intensity(i + p0 - TDD.Minpos) += TDD.intensity(i)
                                         Next
                                     End If
                                 Else

@@ -183,12 +183,13 @@ Private Sub OpenFT(ByVal Filelist() As String)
             ' Colours cycle through 8 entries, starting at index 1. Example: index 1 gives 0 and
             ' index 9 gives 0 again.
             Data(Data.GetUpperBound(0)).Color = (Data.GetUpperBound(0) - 1) Mod 8
-            TreeView_AddItem(Data.GetUpperBound(0), 1)
-            ' Each FT entry is appended to both plot orders 1 and 2.
+            ' Each FT entry is appended to both plot orders 1 and 2, before the tree item, whose
+            ' reference lists are built from plot order 1.
             ReDim Preserve Plotorder(1)(Plotorder(1).GetUpperBound(0) + 1)
             ReDim Preserve Plotorder(2)(Plotorder(2).GetUpperBound(0) + 1)
             Plotorder(1)(Plotorder(1).GetUpperBound(0)) = Data.GetUpperBound(0)
             Plotorder(2)(Plotorder(2).GetUpperBound(0)) = Data.GetUpperBound(0)
+            TreeView_AddItem(Data.GetUpperBound(0), 1)
             newaxis = True
         End If
     Next red

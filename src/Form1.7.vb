@@ -94,8 +94,9 @@ Partial Public Class Form1
         ' graph is indexed by tab, so its order must match the tabs.
         Dim image As New Bitmap(graph(TabControl1.SelectedIndex).Width, graph(TabControl1.SelectedIndex).Height)
         graph(TabControl1.SelectedIndex).DrawToBitmap(image, graph(TabControl1.SelectedIndex).Bounds)
+        ' The clipboard keeps the bitmap itself (Mono hands it on only when asked), so it is not
+        ' disposed here.
         Clipboard.SetData(DataFormats.Bitmap, image)
-        image.Dispose()
 
         Cursor.Current = Cursors.Default
     End Sub

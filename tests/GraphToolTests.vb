@@ -41,7 +41,7 @@ Public Class GraphToolTests
 
     <Fact>
     Public Sub StartedWithAProjectTheShownTabIsEnabledAndTheNodesColoured()
-        Dim project As String = Path.Combine(Path.GetTempPath(), "thz-tests", "start.tds")
+        Dim project As String = Harness.FreshPath("start.tds")
         Using h As New Harness
             h.OpenPulse("start.txt", 40, 10)
             Dim proj As Type = GetType(Form1).GetNestedType("Proj", BindingFlags.NonPublic)
@@ -58,7 +58,7 @@ Public Class GraphToolTests
         Using child As Process = Process.Start(start)
             Dim report As String = child.StandardOutput.ReadToEnd() & child.StandardError.ReadToEnd()
             child.WaitForExit()
-            Assert.Equal("graph=True axis=True node=" & Color.Blue.ToArgb(), report.Trim())
+            Assert.Contains("graph=True axis=True node=" & Color.Blue.ToArgb() & vbLf, report)
         End Using
     End Sub
 

@@ -45,6 +45,28 @@ Public Class Harness
         Return texts
     End Function
 
+    ''' <summary>
+    ''' Answers the next open or save file box with the given path, as a user types it.
+    ''' </summary>
+    Public Shared Sub ChooseFile(ByVal file As String)
+        WhenShown(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Controls.OfType(Of ComboBox)().Any(),
+                  Sub(f)
+                      f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                      f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Presses OK (or Cancel) on the next form of type T.
+    ''' </summary>
+    Public Shared Sub Answer(Of T As Form)(ByVal ok As Boolean)
+        WhenShown(Function(f) TypeOf f Is T,
+                  Sub(f)
+                      f.Controls.OfType(Of Button)().Concat(f.Controls.OfType(Of GroupBox)().SelectMany(Function(g) g.Controls.OfType(Of Button)())).
+                          First(Function(b) b.Text = If(ok, "OK", "Cancel")).PerformClick()
+                  End Sub)
+    End Sub
+
     Public Function CallPrivate(ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Form, args)
     End Function
@@ -58,6 +80,15 @@ Public Class Harness
         Directory.CreateDirectory(dir)
         Dim file As String = Path.Combine(dir, name)
         System.IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' A path in the tests' folder where no file stands yet, for the program to write.
+    ''' </summary>
+    Public Shared Function FreshPath(ByVal name As String) As String
+        Dim file As String = TempFile(name, "")
+        System.IO.File.Delete(file)
         Return file
     End Function
 
@@ -77,6 +108,28 @@ Public Class Harness
     ''' </summary>
     Public Sub OpenPulse(ByVal name As String, ByVal n As Integer, ByVal peak As Integer)
         CallPrivate("OpenTDD", New Object() {New String() {PulseFile(name, n, peak)}})
+    End Sub
+
+    ''' <summary>
+    ''' A spectrum file: frequency, power and phase columns, n rows from 0 in steps of 0.05 THz.
+    ''' </summary>
+    Public Shared Function SpectrumFile(ByVal name As String, ByVal n As Integer, ByVal power As Func(Of Integer, Double), ByVal phase As Func(Of Integer, Double)) As String
+        Dim text As New System.Text.StringBuilder("# spectrum" & vbLf)
+        For i As Integer = 0 To n - 1
+            text.Append(Str(i * 0.05).Trim() & "," & Str(power(i)).Trim() & "," & Str(phase(i)).Trim() & vbLf)
+        Next
+        Return TempFile(name, text.ToString())
+    End Function
+
+    Public Sub OpenSpectrum(ByVal name As String, ByVal n As Integer, ByVal power As Func(Of Integer, Double), ByVal phase As Func(Of Integer, Double))
+        CallPrivate("OpenFT", New Object() {New String() {SpectrumFile(name, n, power, phase)}})
+    End Sub
+
+    ''' <summary>
+    ''' Selects the curve node text under measurement node index, as a click in the tree does.
+    ''' </summary>
+    Public Sub SelectNode(ByVal index As Integer, ByVal text As String)
+        Form.TreeView1.SelectedNode = Form.TreeView1.Nodes(index).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -53,7 +53,7 @@ Public Class SettingsTests
         Using h As New Harness
             h.OpenPulse("header.txt", 40, 10)
             WindowsApplication1.My.MySettings.Default.File_SHeader = "%"
-            Dim target As String = Path.Combine(Path.GetTempPath(), "thz-tests", "saved-header.txt")
+            Dim target As String = Harness.FreshPath("saved-header.txt")
             h.CallPrivate("TDFileSave", target, 1)
             Dim lines = File.ReadAllLines(target)
             Assert.StartsWith("%-Time Domain Data-", lines(0))

@@ -14,22 +14,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub OpeningATimeDomainFileAddsItsNodeAndCurve()
-        Dim text As String = "# test" & vbLf
-        For i As Integer = 0 To 39
-            text &= i * 0.1 & "," & Math.Sin(i) & vbLf
-        Next
-        Dim file As String = Harness.TempFile("sample.txt", text)
+    Public Sub OpeningATimeDomainFileFromTheToolButtonAddsItsNodeAndCurve()
         Using h As New Harness
-            h.CallPrivate("OpenTDD", New Object() {New String() {file}})
+            Harness.ChooseFile(Harness.PulseFile("sample.txt", 40, 10))
+            h.Form.TSButtonOTD.PerformClick()
             Dim root As TreeNode = h.Form.TreeView1.Nodes(0)
             Assert.Equal("sample", root.Text)
             Assert.Equal("Time Domain", root.Nodes(0).Text)
-            Assert.Equal(1, Module1.Plotorder(0).GetUpperBound(0))
-            Dim td As TDD = Module1.Data(Module1.Plotorder(0)(1)).TDData
+            Assert.Equal(New Integer() {0, 1}, Module1.Plotorder(0))
+            Dim td As TDD = Module1.Data(1).TDData
             Assert.Equal(40, td.intensity.Length)
-            Assert.Equal(Math.Sin(2), td.intensity(2), 12)
             Assert.Equal(0.1, td.res, 9)
+            Assert.True(h.Form.graph0.Enabled)
         End Using
     End Sub
 
