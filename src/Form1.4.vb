@@ -442,7 +442,9 @@ Partial Public Class Form1
             Select Case snode.Text
                 Case "Time Domain"
                     RemovePlotOrder(0, datano)
-                    TreeView1.Nodes.Remove(snode)
+                    ' A curve node leaves its measurement by its own Remove; Mono's root
+                    ' collection removes only the nodes it holds itself.
+                    snode.Remove()
                     Call ClearTDData(datano)
 
 
@@ -463,9 +465,9 @@ Partial Public Class Form1
                         ' is NextNode here and PrevNode in the Phase case. It is removed first
                         ' because once snode leaves the tree, its NextNode and PrevNode are
                         ' Nothing.
-                        TreeView1.Nodes.Remove(snode.NextNode)
+                        snode.NextNode.Remove()
                         RemovePlotOrder(1, datano)
-                        TreeView1.Nodes.Remove(snode)
+                        snode.Remove()
 
                     End If
 
@@ -482,9 +484,9 @@ Partial Public Class Form1
 
                     Else
                         RemovePlotOrder(1, datano)
-                        TreeView1.Nodes.Remove(snode.PrevNode)
+                        snode.PrevNode.Remove()
                         RemovePlotOrder(2, datano)
-                        TreeView1.Nodes.Remove(snode)
+                        snode.Remove()
 
                     End If
 
@@ -492,7 +494,7 @@ Partial Public Class Form1
 
                 Case "Absorbance"
                     RemovePlotOrder(3, datano)
-                    TreeView1.Nodes.Remove(snode)
+                    snode.Remove()
 
                     Call ClearABData(datano)
                 Case "n"
@@ -508,9 +510,9 @@ Partial Public Class Form1
                         TreeView1.Nodes.Remove(snode.Parent)
                     Else
                         RemovePlotOrder(5, datano)
-                        TreeView1.Nodes.Remove(snode.NextNode)
+                        snode.NextNode.Remove()
                         RemovePlotOrder(4, datano)
-                        TreeView1.Nodes.Remove(snode)
+                        snode.Remove()
 
                     End If
 
@@ -527,9 +529,9 @@ Partial Public Class Form1
                         TreeView1.Nodes.Remove(snode.Parent)
                     Else
                         RemovePlotOrder(4, datano)
-                        TreeView1.Nodes.Remove(snode.PrevNode)
+                        snode.PrevNode.Remove()
                         RemovePlotOrder(5, datano)
-                        TreeView1.Nodes.Remove(snode)
+                        snode.Remove()
                     End If
 
                     Call ClearNKData(datano)

@@ -67,6 +67,16 @@ Public Class Harness
                   End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The saved files write 15 significant digits; values read back agree to that.
+    ''' </summary>
+    Public Shared Sub AssertClose(ByVal expected() As Double, ByVal actual() As Double)
+        Assert.Equal(expected.Length, actual.Length)
+        For i As Integer = 0 To expected.Length - 1
+            Assert.True(Math.Abs(expected(i) - actual(i)) <= 0.000000000001 * Math.Max(1, Math.Abs(expected(i))), expected(i) & " <> " & actual(i))
+        Next
+    End Sub
+
     Public Function CallPrivate(ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Form, args)
     End Function
