@@ -46,6 +46,12 @@ Public Class ViewTests
             Dim span As Double = g.WXmax - g.WXmin
             h.CallPrivate("Form1_KeyPress", h.Form, New KeyEventArgs(Keys.Left))
             Assert.Equal(all(0) + span * 0.05, g.WXmin, 6)
+            ' Dragging with the hand moves the view against the pointer.
+            Dim left As Double = g.WXmin
+            h.Form.TSButtonHand.Checked = True
+            h.CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(2.0), g.YW2P(0.0), 0))
+            h.CallPrivate("GMouseMove", g, New MouseEventArgs(MouseButtons.Left, 0, g.XW2P(1.0), g.YW2P(0.0), 0))
+            Assert.Equal(left + 1, g.WXmin, 1)
         End Using
     End Sub
 
