@@ -27,9 +27,7 @@ Public Class GraphToolTests
             h.OpenPulse("peak.txt", 40, 35)
             h.Form.TSButtonRemovePeak.Checked = True
             Dim g As Plot = h.Form.graph0
-            Dim y As Integer = g.Height \ 2
-            h.CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(3.0), y, 0))
-            h.CallPrivate("GMouseUp", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(5.0), y, 0))
+            h.Drag(g, 3.0, 0.0, 5.0, 0.0)
             Dim v As Double() = Module1.Data(1).TDData.intensity
             Dim slope As Double = (v(39) - v(30)) / 9
             For i As Integer = 30 To 39

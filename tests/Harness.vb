@@ -62,8 +62,7 @@ Public Class Harness
     Public Shared Sub Answer(Of T As Form)(ByVal ok As Boolean)
         WhenShown(Function(f) TypeOf f Is T,
                   Sub(f)
-                      f.Controls.OfType(Of Button)().Concat(f.Controls.OfType(Of GroupBox)().SelectMany(Function(g) g.Controls.OfType(Of Button)())).
-                          First(Function(b) b.Text = If(ok, "OK", "Cancel")).PerformClick()
+                      f.Controls.OfType(Of Button)().First(Function(b) b.Text = If(ok, "OK", "Cancel")).PerformClick()
                   End Sub)
     End Sub
 
@@ -75,6 +74,14 @@ Public Class Harness
         For i As Integer = 0 To expected.Length - 1
             Assert.True(Math.Abs(expected(i) - actual(i)) <= 0.000000000001 * Math.Max(1, Math.Abs(expected(i))), expected(i) & " <> " & actual(i))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Presses the left button on graph g at (x1, y1) and releases it at (x2, y2), in data units.
+    ''' </summary>
+    Public Sub Drag(ByVal g As Plot, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
+        CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(x1), g.YW2P(y1), 0))
+        CallPrivate("GMouseUp", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(x2), g.YW2P(y2), 0))
     End Sub
 
     Public Function CallPrivate(ByVal name As String, ByVal ParamArray args() As Object) As Object

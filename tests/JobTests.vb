@@ -125,8 +125,7 @@ Public Class JobTests
             h.OpenPulse("zoom.txt", 40, 10)
             Dim g As Plot = h.Form.graph0
             h.Form.TSButtonZoomIn.Checked = True
-            h.CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(1.0), g.YW2P(0.8), 0))
-            h.CallPrivate("GMouseUp", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(2.0), g.YW2P(-0.2), 0))
+            h.Drag(g, 1.0, 0.8, 2.0, -0.2)
             Assert.Equal(1.0, g.WXmin, 1)
             Assert.Equal(2.0, g.WXmax, 1)
             Assert.Equal(-0.2, g.WYmin, 1)

@@ -5,11 +5,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class ViewTests
 
-    Private Shared Sub Drag(ByVal h As Harness, ByVal g As Plot, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
-        h.CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(x1), g.YW2P(y1), 0))
-        h.CallPrivate("GMouseUp", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(x2), g.YW2P(y2), 0))
-    End Sub
-
     ''' <summary>
     ''' Types value into box (0 X min, 1 X max, 2 Y min, 3 Y max) of an axis box and presses Enter.
     ''' </summary>
@@ -27,11 +22,11 @@ Public Class ViewTests
             h.Form.TSButtonShowAll.PerformClick()
             Dim all As Double() = {g.WXmin, g.WXmax, g.WYmin, g.WYmax}
             h.Form.TSButtonZoomIn.Checked = True
-            Drag(h, g, 1, 0.5, 2, 0)
+            h.Drag(g, 1, 0.5, 2, 0)
             h.Form.TSButtonZoomIn.Checked = False
             h.Form.TSButtonZoomOut.Checked = True
             ' A box half the view wide doubles the view about the box's centre.
-            Drag(h, g, 1.25, 0.375, 1.75, 0.125)
+            h.Drag(g, 1.25, 0.375, 1.75, 0.125)
             Assert.Equal(0.5, g.WXmin, 1)
             Assert.Equal(2.5, g.WXmax, 1)
             h.Form.TSButtonZoomBack.PerformClick()
