@@ -12,6 +12,9 @@ Public Class Harness
     Public ReadOnly Form As New Form1
 
     Public Sub New()
+        ' Mono's file boxes remember their last folder across runs; one that no longer resolves
+        ' (a path with the program's trailing backslash, read without MONO_IOMAP) opens a warning.
+        File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "mwf_config"))
         Form.Show()
         Application.DoEvents()
     End Sub
