@@ -405,6 +405,7 @@ Partial Public Class Form1
         ' controls unchanged.
         If Dialog2.DialogResult = Windows.Forms.DialogResult.OK Then
             Parameter_Set()
+            graph(TabControl1.SelectedIndex).Refresh()
         End If
     End Sub
 

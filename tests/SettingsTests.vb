@@ -4,6 +4,11 @@ Public Class SettingsTests
     Public Sub OkStoresTextFontColourAndNkDefaultsAndTheMainWindowAppliesThem()
         Using h As New Harness
             Dim font As New Font("Arial", 20)
+            ' Titles painted on the whole graph once OK is pressed.
+            Dim painted As New List(Of String)
+            AddHandler h.Form.graph0.Paint, Sub(s, e)
+                                                If e.ClipRectangle.Contains(h.Form.graph0.ClientRectangle) Then painted.Add(h.Form.graph0.Plottitle)
+                                            End Sub
             Harness.WhenShown(Function(f) TypeOf f Is Dialog2,
                               Sub(f)
                                   Dim d As Dialog2 = CType(f, Dialog2)
@@ -15,6 +20,7 @@ Public Class SettingsTests
                                   d.OK_Button.PerformClick()
                               End Sub)
             h.Form.ToolStripSetting.PerformClick()
+            Assert.Contains("My Title", painted)
             Dim settings = WindowsApplication1.My.MySettings.Default
             Assert.Equal("My Title", settings.Graph_Title0)
             Assert.Equal(20.0F, settings.Graph_TFont.Size)
@@ -46,6 +52,29 @@ Public Class SettingsTests
             Assert.Equal("Time Domain Data", shown)
             Assert.Equal("Time Domain Data", h.Form.graph0.Plottitle)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedSettingsComeBackAsTheyWereReadOrChanged()
+        Dim settings = WindowsApplication1.My.MySettings.Default
+        ' The store is the user.config that Save has just written; without it every setting is
+        ' read from its default, as at a first start.
+        settings.Graph_Title0 = "Saved Title"
+        settings.Save()
+        Dim store As String = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Last()
+        Try
+            File.Delete(store)
+            settings.Reload()
+            Assert.Equal("#", settings.File_LHeader)
+            settings.Graph_Title0 = "Saved Title"
+            settings.Save()
+            settings.Reload()
+            Assert.Equal("#", settings.File_LHeader)
+            Assert.Equal("Saved Title", settings.Graph_Title0)
+        Finally
+            File.Delete(store)
+            settings.Reload()
+        End Try
     End Sub
 
     <Fact>
