@@ -364,6 +364,15 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub TreeView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TreeView1.MouseDown
+        ' Mono opens a node's context menu before NodeMouseClick, so there the right-clicked node
+        ' is selected as the button goes down.
+        Dim node As TreeNode = TreeView1.GetNodeAt(e.Location)
+        If e.Button = Windows.Forms.MouseButtons.Right AndAlso node IsNot Nothing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            TreeView1.SelectedNode = node
+        End If
+    End Sub
+
     Private Sub TreeView1_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles TreeView1.BeforeLabelEdit
 
         ' Only the measurement nodes, level 0, can be renamed. Curve labels are matched by text
@@ -405,6 +414,10 @@ Partial Public Class Form1
     Private Sub TreeView_RemoveItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles Context1Remove.Click, TSButtonRemove.Click
 
         Dim snode As TreeNode = TreeView1.SelectedNode
+        ' When the selected measurement goes, Windows selects the following one, else the one
+        ' before; Mono selects none when the last one goes, so that node is kept here.
+        Dim follow As TreeNode = If(snode.Level = 0, snode, snode.Parent)
+        follow = If(follow.NextNode, follow.PrevNode)
 
         ' Every node's Tag holds the Data index of its measurement, including child nodes.
         Dim datano As Integer = CType(snode.Tag, Integer)
@@ -539,6 +552,8 @@ Partial Public Class Form1
             End Select
 
         End If
+
+        If TreeView1.SelectedNode Is Nothing Then TreeView1.SelectedNode = follow
 
         ' The combo boxes list the measurements still in the spectrum plot order. Each is looked
         ' up through its NodeNo, so that index must be current before this runs.

@@ -69,6 +69,40 @@ Public Class TreeTests
     End Sub
 
     <Fact>
+    Public Sub RemovingTheLastMeasurementSelectsTheOneBeforeStillPlotted()
+        Using h As New Harness
+            h.OpenSpectrum("before.txt", 40, Function(i) 1.0, Function(i) 0.0)
+            h.OpenPulse("last.txt", 40, 10)
+            h.SelectNode(0, "Single Beam")
+            Remove(h, h.Form.TreeView1.Nodes(1))
+            Assert.Equal(New Integer() {0, 1}, Module1.Plotorder(1))
+            Assert.Equal("before\Single Beam", h.Form.TreeView1.SelectedNode.FullPath)
+            Assert.Equal(1, h.Form.TabControl1.SelectedIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnACurveOpensTheCurveMenuForThatCurve()
+        Using h As New Harness
+            h.OpenPulse("first.txt", 40, 10)
+            h.OpenPulse("second.txt", 40, 12)
+            h.Form.TreeView1.SelectedNode = h.Form.TreeView1.Nodes(0)
+            Dim curve As TreeNode = h.Form.TreeView1.Nodes(1).Nodes(0)
+            Dim at As New Point(curve.Bounds.X + 2, curve.Bounds.Y + 2)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.Form.TreeView1, New Object() {New MouseEventArgs(MouseButtons.Right, 1, at.X, at.Y, 0)})
+            h.Form.ContextMenuStrip1.Show(h.Form.TreeView1, at)
+            Try
+                Assert.Same(curve, h.Form.TreeView1.SelectedNode)
+                Assert.True(h.Form.Context1Save.Available)
+                Assert.True(h.Form.Context1Info.Available)
+                Assert.True(h.Form.Context1Show.Checked)
+            Finally
+                h.Form.ContextMenuStrip1.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClickingTheShownCurveCyclesItsColourWhenSwitchedOn()
         Using h As New Harness
             h.OpenPulse("colour.txt", 40, 10)
