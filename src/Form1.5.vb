@@ -288,7 +288,7 @@ Partial Public Class Form1
 
     Private Sub TreeView1_DragEnter(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.DragEventArgs) Handles _
-    TreeView1.DragEnter, TabPage1.DragEnter, TabPage2.DragEnter, TabPage3.DragEnter, TabPage4.DragEnter, TabPage5.DragEnter, TabPage6.DragEnter
+    TreeView1.DragEnter, TabPage1.DragEnter, TabPage2.DragEnter, TabPage3.DragEnter, TabPage4.DragEnter, TabPage5.DragEnter, TabPage6.DragEnter, TabPage7.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         End If
@@ -314,7 +314,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TabPage4_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TabPage4.DragDrop, TabPage5.DragDrop, TabPage6.DragDrop
+    Private Sub TabPage4_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TabPage4.DragDrop, TabPage5.DragDrop, TabPage6.DragDrop, TabPage7.DragDrop
         Dim FilesList() As String
         FilesList = CType(e.Data.GetData(DataFormats.FileDrop), String())
         If System.IO.Path.GetExtension(FilesList(0)) = ".tds" Or System.IO.Path.GetExtension(FilesList(0)) = ".TDS" Then

@@ -632,6 +632,7 @@ Partial Class Form1
         '
         'TabPage5
         '
+        Me.TabPage5.AllowDrop = True
         Me.TabPage5.Controls.Add(Me.SplitContainer4)
         resources.ApplyResources(Me.TabPage5, "TabPage5")
         Me.TabPage5.Name = "TabPage5"
@@ -652,6 +653,7 @@ Partial Class Form1
         '
         'TabPage6
         '
+        Me.TabPage6.AllowDrop = True
         Me.TabPage6.Controls.Add(Me.SplitContainer5)
         resources.ApplyResources(Me.TabPage6, "TabPage6")
         Me.TabPage6.Name = "TabPage6"
@@ -672,6 +674,7 @@ Partial Class Form1
         '
         'TabPage7
         '
+        Me.TabPage7.AllowDrop = True
         Me.TabPage7.Controls.Add(Me.SplitContainer6)
         resources.ApplyResources(Me.TabPage7, "TabPage7")
         Me.TabPage7.Name = "TabPage7"

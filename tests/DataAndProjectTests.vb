@@ -78,6 +78,26 @@ Public Class DataAndProjectTests
     End Sub
 
     <Fact>
+    Public Sub AProjectDroppedOnTheAbsorbanceNOrKTabOpens()
+        Dim project As String = Harness.FreshPath("dropped.tds")
+        Using h As New Harness
+            h.OpenPulse("dropped.txt", 40, 10)
+            Harness.ChooseFile(project)
+            h.Form.TSButtonSPJ.PerformClick()
+            For Each page As TabPage In New TabPage() {h.Form.TabPage5, h.Form.TabPage6, h.Form.TabPage7}
+                h.OpenPulse("extra.txt", 40, 12)
+                Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {project}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+                Assert.True(page.AllowDrop, page.Text)
+                For Each raise In New String() {"OnDragEnter", "OnDragDrop"}
+                    GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, New Object() {drop})
+                Next
+                Assert.Equal(DragDropEffects.Copy, drop.Effect)
+                Assert.Equal(New String() {"dropped"}, h.Form.TreeView1.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewProjectAskedAndCancelledKeepsTheData()
         Using h As New Harness
             h.OpenPulse("kept.txt", 40, 10)
