@@ -42,16 +42,17 @@ Public Class axisbox
                 .Tag = i
                 .Text = "0"
             End With
-            AddHandler box(i).KeyDown, AddressOf BoxKeyDown
+            AddHandler box(i).KeyPress, AddressOf BoxKeyPress
             Controls.Add(box(i))
         Next
 
         ResumeLayout(False)
     End Sub
 
-    Private Sub BoxKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        If e.KeyCode <> Keys.Enter Then Exit Sub
-        e.SuppressKeyPress = True
+    ' Enter is taken as KeyPress: the main window previews every KeyDown and marks it handled.
+    Private Sub BoxKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        If e.KeyChar <> ControlChars.Cr Then Exit Sub
+        e.Handled = True
         Dim i As Integer = sender.Tag
         If IsNumeric(box(i).Text) Then
             SetValue(i, CDbl(box(i).Text))

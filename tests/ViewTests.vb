@@ -6,13 +6,19 @@ Imports System.Reflection
 Public Class ViewTests
 
     ''' <summary>
-    ''' Types value into box (0 X min, 1 X max, 2 Y min, 3 Y max) of an axis box and presses Enter.
+    ''' Types value into box (0 X min, 1 X max, 2 Y min, 3 Y max) of an axis box and presses Enter
+    ''' there: the key's messages go to the focused box, with the main window previewing them.
+    ''' Returns the box's text after Enter.
     ''' </summary>
-    Private Shared Sub Type(ByVal axis As axisbox, ByVal box As Integer, ByVal value As String)
-        Dim boxes = axis.Controls.OfType(Of TextBox)().ToArray()
-        boxes(box).Text = value
-        GetType(axisbox).GetMethod("BoxKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(axis, New Object() {boxes(box), New KeyEventArgs(Keys.Enter)})
-    End Sub
+    Private Shared Function Type(ByVal axis As axisbox, ByVal box As Integer, ByVal value As String)
+        Dim target As TextBox = axis.Controls.OfType(Of TextBox)().ToArray()(box)
+        target.Text = value
+        target.Focus()
+        For Each key In New Message() {Message.Create(target.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero), Message.Create(target.Handle, &H102, New IntPtr(13), IntPtr.Zero)}
+            If Not target.PreProcessMessage(key) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {key})
+        Next
+        Return target.Text
+    End Function
 
     <Fact>
     Public Sub ZoomOutPreviousViewWheelAndArrowKeys()
@@ -75,7 +81,7 @@ Public Class ViewTests
             Type(h.Form.axisbox0, 0, "4")
             Assert.Equal(0.0, h.Form.graph0.WXmin)
             Assert.Equal(0.0, h.Form.axisbox0.Xmin)
-            Type(h.Form.axisbox0, 0, "abc")
+            Assert.Equal("0", Type(h.Form.axisbox0, 0, "abc"))
             Assert.Equal(0.0, h.Form.axisbox0.Xmin)
             h.OpenSpectrum("log.txt", 40, Function(i) 2.0, Function(i) 0.0)
             Dim bottom As Double = h.Form.graph1.WYmin
