@@ -349,6 +349,9 @@ Partial Public Class Form1
                 Data(ID).FTData.phase(j) = Data(ID).FTData.phase(j) + 360
             End If
         Next
+        ' The phase range, which Show All reads, moves by the same turn.
+        Data(ID).FTData.pMax += If(My.Settings.FT_rad, 2 * Math.PI, 360)
+        Data(ID).FTData.pMin += If(My.Settings.FT_rad, 2 * Math.PI, 360)
         graph(2).Refresh()
     End Sub
 
@@ -361,6 +364,9 @@ Partial Public Class Form1
                 Data(ID).FTData.phase(j) = Data(ID).FTData.phase(j) - 360
             End If
         Next
+        ' The phase range, which Show All reads, moves by the same turn.
+        Data(ID).FTData.pMax -= If(My.Settings.FT_rad, 2 * Math.PI, 360)
+        Data(ID).FTData.pMin -= If(My.Settings.FT_rad, 2 * Math.PI, 360)
         graph(2).Refresh()
     End Sub
 

@@ -4,7 +4,7 @@ Imports System.Reflection
 Public Class GraphToolTests
 
     <Fact>
-    Public Sub PhaseUpThenDownMovesEveryPhaseByOneTurnAndBack()
+    Public Sub PhaseUpThenDownMovesEveryPhaseAndShowAllByOneTurnAndBack()
         Using h As New Harness
             h.OpenPulse("phase.txt", 64, 20)
             h.Form.ButtonFT.PerformClick()
@@ -14,6 +14,9 @@ Public Class GraphToolTests
             For i As Integer = 0 To before.Length - 1
                 Assert.Equal(before(i) + 2 * Math.PI, Module1.Data(1).FTData.phase(i), 9)
             Next
+            h.Form.TSButtonShowAll.PerformClick()
+            Assert.InRange(Module1.Data(1).FTData.phase.Max(), h.Form.graph2.WYmin, h.Form.graph2.WYmax)
+            Assert.InRange(Module1.Data(1).FTData.phase.Min(), h.Form.graph2.WYmin, h.Form.graph2.WYmax)
             h.Form.TSButtonPhaseDown.PerformClick()
             For i As Integer = 0 To before.Length - 1
                 Assert.Equal(before(i), Module1.Data(1).FTData.phase(i), 9)
