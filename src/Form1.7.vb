@@ -159,6 +159,14 @@ Partial Public Class Form1
         End If
 
         If psd.ShowDialog() = DialogResult.OK Then
+            ' Mono's preview sizes each page from the paper alone and ignores Landscape; an upright
+            ' paper of the turned size previews the page as it prints.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso pd.DefaultPageSettings.Landscape Then
+                With pd.DefaultPageSettings
+                    .PaperSize = New Drawing.Printing.PaperSize(.PaperSize.PaperName, .PaperSize.Height, .PaperSize.Width)
+                    .Landscape = False
+                End With
+            End If
             Dim pvdlg As New System.Windows.Forms.PrintPreviewDialog()
             pvdlg.Document = pd
             pvdlg.ShowDialog()
