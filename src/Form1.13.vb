@@ -241,9 +241,9 @@ Partial Public Class Form1
             v = (2 * PI * thickness * freq) / 0.299792458
             ' n = 1 + (sample phase - reference phase + arg of the slab term) / v.
             nx = ((srcP - refP + Refterm1(n, k, v, CInt(NumericUpDown5.Value))(1)) / v) + 1
-            ' k comes from the amplitude ratio divided by |slab term|, over 2v. A ratio of e^-1
+            ' k comes from the power ratio divided by |slab term|², over 2v. A ratio of e^-1
             ' with |term| = 1 and v = 20.96 gives k ≈ 0.024.
-            kx = -Log(srcS / refS / Refterm1(n, k, v, NumericUpDown5.Value)(0)) / (v * 2) 'k≒a2
+            kx = -Log(srcS / refS / Refterm1(n, k, v, NumericUpDown5.Value)(0) ^ 2) / (v * 2) 'k≒a2
             If Math.Abs(n - nx) < My.Settings.nk_syuusoku Then
                 finish = True
             End If

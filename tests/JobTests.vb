@@ -57,13 +57,18 @@ Public Class JobTests
     Public Sub RefractiveIndexAgainstTheChosenReference()
         Using h As New Harness
             h.OpenSpectrum("reference.txt", 40, Flat, NoPhase)
-            ' A 1 mm slab that delays the phase by 2 pi f d (n - 1) / c with n = 2 and absorbs
-            ' nothing but its two surfaces.
-            h.OpenSpectrum("slab.txt", 40, Function(i) (4 * 2 / 9.0) ^ 2, Function(i) 2 * Math.PI * i * 0.05 / 0.299792458)
+            ' A 1 mm slab with n = 2 and k = 0.01, no echoes: power |T|² e^(-2kv) and phase
+            ' (n - 1) v - arg T, with v = 2 pi f d / c and T the program's own surface term.
+            Dim t As Double() = CType(h.CallPrivate("Refterm1", 2.0, 0.01, 0.0, 0.0F), Double())
+            Dim v As Func(Of Integer, Double) = Function(i) 2 * Math.PI * i * 0.05 / 0.299792458
+            h.OpenSpectrum("slab.txt", 40, Function(i) t(0) ^ 2 * Math.Exp(-2 * 0.01 * v(i)), Function(i) v(i) - t(1))
             h.Form.ComboBox4.SelectedIndex = 0
             h.Form.ButtonNK.PerformClick()
             Dim nk As nk = Module1.Data(2).NKData
-            Assert.Equal(2.0, nk.n(10), 3)
+            For Each i In New Integer() {10, 20, 39}
+                Assert.Equal(2.0, nk.n(i), 3)
+                Assert.Equal(0.01, nk.k(i), 5)
+            Next
             Assert.Equal(40, nk.k.Length)
             Assert.Equal(New Integer() {0, 2}, Module1.Plotorder(4))
             Assert.Equal(New Integer() {0, 2}, Module1.Plotorder(5))
