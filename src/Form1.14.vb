@@ -66,6 +66,20 @@ Partial Public Class Form1
         Public AXLog(,)() As Double
     End Structure
 
+    ''' <summary>
+    ''' Lets a project file name only Proj and the structures it holds; a file that names any
+    ''' other type is refused before anything of that type is made.
+    ''' </summary>
+    Private Class ProjBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each t As Type In New Type() {GetType(Proj), GetType(Spectrum), GetType(TDD), GetType(FT), GetType(Abs), GetType(nk)}
+                If typeName = t.FullName Then Return t
+            Next
+            Throw New System.Runtime.Serialization.SerializationException("Not a project type: " & typeName)
+        End Function
+    End Class
+
 
     Protected Overrides Sub OnClosed(ByVal e As EventArgs)
         MyBase.OnClosed(e)

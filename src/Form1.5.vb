@@ -126,7 +126,36 @@ Partial Public Class Form1
 
     Public Function LoadFromBinaryFile(ByVal path As String) As Boolean
         Dim plist() As String
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
+        Dim project As New Proj
+
+        Try
+
+            'Open Binary file to read
+            fs = New FileStream(path, FileMode.Open, FileAccess.Read)
+            Dim formatter As New BinaryFormatter()
+            ' The file may name only the project's own structures.
+            formatter.Binder = New ProjBinder()
+
+            'Deserialize the project from the file.
+            project = CType(formatter.Deserialize(fs), Proj)
+
+        Catch ex As FileNotFoundException
+            MsgBox("File " & path & " is not exist", MsgBoxStyle.OkOnly, "Error")
+            Return False
+        Catch ex As UnauthorizedAccessException
+            MsgBox("Can not access" & path, MsgBoxStyle.OkOnly, "Error")
+            Return False
+        Catch ex As Exception
+            MsgBox("Can not open" & path, MsgBoxStyle.OkOnly, "Error")
+            Return False
+        Finally
+            'Close the file.
+            If fs IsNot Nothing Then fs.Close()
+        End Try
+
+        ' The loaded data is reset only once the file has been read, so a file that cannot be read
+        ' leaves it as it was.
         ReDim Data(0)
 
         For j As Integer = 0 To 5
@@ -143,34 +172,9 @@ Partial Public Class Form1
         'clear TabControl1_Change information 02/10/2007
         TabControl1_Change(Nothing, Nothing)
 
-        Try
-
-            Dim project As New Proj
-            'Open Binary file to read
-            fs = New FileStream(path, FileMode.Open, FileAccess.Read)
-            Dim formatter As New BinaryFormatter()
-
-            'Deserialize the project from the file.
-            project = CType(formatter.Deserialize(fs), Proj)
-
-            'Close the file.
-            fs.Close()
-
-            Data = project.Data
-            Plotorder = project.Plotorder
-            AXLog = project.AXLog
-
-
-        Catch ex As FileNotFoundException
-            MsgBox("File " & path & " is not exist", MsgBoxStyle.OkOnly, "Error")
-            Return False
-        Catch ex As UnauthorizedAccessException
-            MsgBox("Can not access" & path, MsgBoxStyle.OkOnly, "Error")
-            Return False
-        Catch ex As Exception
-            MsgBox("Can not open" & path, MsgBoxStyle.OkOnly, "Error")
-            Return False
-        End Try
+        Data = project.Data
+        Plotorder = project.Plotorder
+        AXLog = project.AXLog
 
         Dim intFiles As Integer
         For intFiles = 1 To Data.GetUpperBound(0)
@@ -264,22 +268,21 @@ Partial Public Class Form1
 
         TabControl1_Change(Nothing, Nothing)
 
-
+        Return True
     End Function
 
     Public Shared Sub SaveToBinaryFile(ByVal obj As Object, ByVal path As String)
         Try
-            ' Open a file stream for writing.
-            Dim fs As New FileStream(path, FileMode.Create, FileAccess.Write)
+            ' Open a file stream for writing; Using closes it also when Serialize fails.
+            Using fs As New FileStream(path, FileMode.Create, FileAccess.Write)
 
-            ' Construct a BinaryFormatter and use it to serialize the data to the stream.
-            Dim formatter As New BinaryFormatter()
+                ' Construct a BinaryFormatter and use it to serialize the data to the stream.
+                Dim formatter As New BinaryFormatter()
 
 
-            formatter.Serialize(fs, obj)
+                formatter.Serialize(fs, obj)
 
-            ' Close the file.
-            fs.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox("Can not open" & path, MsgBoxStyle.OkOnly, "Error")
@@ -298,7 +301,7 @@ Partial Public Class Form1
         Dim FilesList() As String
         FilesList = CType(e.Data.GetData(DataFormats.FileDrop), String())
         If System.IO.Path.GetExtension(FilesList(0)) = ".tds" Or System.IO.Path.GetExtension(FilesList(0)) = ".TDS" Then
-            LoadFromBinaryFile(FilesList(0))
+            LoadDroppedProject(FilesList(0))
         Else
             OpenTDD(FilesList)
         End If
@@ -308,7 +311,7 @@ Partial Public Class Form1
         Dim FilesList() As String
         FilesList = CType(e.Data.GetData(DataFormats.FileDrop), String())
         If System.IO.Path.GetExtension(FilesList(0)) = ".tds" Or System.IO.Path.GetExtension(FilesList(0)) = ".TDS" Then
-            LoadFromBinaryFile(FilesList(0))
+            LoadDroppedProject(FilesList(0))
         Else
             OpenFT(FilesList)
         End If
@@ -318,8 +321,25 @@ Partial Public Class Form1
         Dim FilesList() As String
         FilesList = CType(e.Data.GetData(DataFormats.FileDrop), String())
         If System.IO.Path.GetExtension(FilesList(0)) = ".tds" Or System.IO.Path.GetExtension(FilesList(0)) = ".TDS" Then
-            LoadFromBinaryFile(FilesList(0))
+            LoadDroppedProject(FilesList(0))
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A dropped project replaces the loaded data, so it asks first when data is loaded, as Open
+    ''' Project does.
+    ''' </summary>
+    Private Sub LoadDroppedProject(ByVal path As String)
+        If Data.GetUpperBound(0) > 0 Then
+            Dialog4.StartPosition = FormStartPosition.Manual
+            Dialog4.Left = Me.Left + (Me.Width - Dialog4.Width) \ 2
+            Dialog4.Top = Me.Top + (Me.Height - Dialog4.Height) \ 2
+            Dialog4.Owner = Me
+            Dialog4.Title = "Open Project"
+            Dialog4.Dialog = "Reset data and Open Project ?"
+            If Dialog4.ShowDialog() <> DialogResult.OK Then Exit Sub
+        End If
+        LoadFromBinaryFile(path)
     End Sub
 
     Private Sub OTDButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonOTD.Click, ToolStripOpenTDD.Click

@@ -77,23 +77,44 @@ Public Class DataAndProjectTests
         End Using
     End Sub
 
+    Private Shared Sub Drop(ByVal target As Control, ByVal file As String)
+        Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+        For Each raise In New String() {"OnDragEnter", "OnDragDrop"}
+            GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {drop})
+        Next
+        Assert.Equal(DragDropEffects.Copy, drop.Effect)
+    End Sub
+
     <Fact>
-    Public Sub AProjectDroppedOnTheAbsorbanceNOrKTabOpens()
+    Public Sub AProjectDroppedOnTheAbsorbanceNOrKTabOpensOnceAsked()
         Dim project As String = Harness.FreshPath("dropped.tds")
         Using h As New Harness
+            Dim names = Function() h.Form.TreeView1.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray()
             h.OpenPulse("dropped.txt", 40, 10)
             Harness.ChooseFile(project)
             h.Form.TSButtonSPJ.PerformClick()
             For Each page As TabPage In New TabPage() {h.Form.TabPage5, h.Form.TabPage6, h.Form.TabPage7}
                 h.OpenPulse("extra.txt", 40, 12)
-                Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {project}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
                 Assert.True(page.AllowDrop, page.Text)
-                For Each raise In New String() {"OnDragEnter", "OnDragDrop"}
-                    GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, New Object() {drop})
-                Next
-                Assert.Equal(DragDropEffects.Copy, drop.Effect)
-                Assert.Equal(New String() {"dropped"}, h.Form.TreeView1.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+                Harness.Answer(Of Dialog4)(True)
+                Drop(page, project)
+                Assert.Equal(New String() {"dropped"}, names())
             Next
+            ' Cancelled, or a file that is no project, the loaded data stays; a type that the file
+            ' names and no project holds is not even made.
+            h.OpenPulse("extra.txt", 40, 12)
+            Harness.Answer(Of Dialog4)(False)
+            Drop(h.Form.TreeView1, project)
+            Assert.Equal(New String() {"dropped", "extra"}, names())
+            Dim other As String = Harness.FreshPath("other.tds")
+            Form1.SaveToBinaryFile(New NotAProjectPart, other)
+            Harness.Answer(Of Dialog4)(True)
+            Dim said As List(Of String) = Harness.CloseMessageBox()
+            Drop(h.Form.TreeView1, other)
+            Assert.Equal(New String() {"Can not open" & other}, said.ToArray())
+            Assert.False(NotAProjectPart.Made)
+            Assert.Equal(New String() {"dropped", "extra"}, names())
+            Assert.Equal(New Integer() {0, 1, 2}, Module1.Plotorder(0))
         End Using
     End Sub
 
@@ -113,4 +134,16 @@ Public Class DataAndProjectTests
         End Using
     End Sub
 
+End Class
+
+''' <summary>
+''' A serializable type that no project holds; Made tells whether reading a file built one.
+''' </summary>
+<Serializable>
+Public Class NotAProjectPart
+    Public Shared Made As Boolean
+    <Runtime.Serialization.OnDeserialized>
+    Private Sub Done(ByVal context As Runtime.Serialization.StreamingContext)
+        Made = True
+    End Sub
 End Class
