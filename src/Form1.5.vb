@@ -19,13 +19,14 @@ Partial Public Class Form1
             g.DrawLines(myPen, points)
             ImageList2.Images(i) = icon
             g.Dispose()
+            myPen.Dispose()
         Next
     End Sub
 
     Private Sub NewProject(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonNPJ.Click, ToolStripMenuNewProject.Click
         Dialog4.StartPosition = FormStartPosition.Manual
-        Dialog4.Left = Me.Left + (Me.Width - Dialog2.Width) \ 2
-        Dialog4.Top = Me.Top + (Me.Height - Dialog2.Height) \ 2
+        Dialog4.Left = Me.Left + (Me.Width - Dialog4.Width) \ 2
+        Dialog4.Top = Me.Top + (Me.Height - Dialog4.Height) \ 2
         Dialog4.Owner = Me
         Dialog4.Title = "New Project"
         Dialog4.Dialog = "Reset data and Open New Project ?"
@@ -86,8 +87,8 @@ Partial Public Class Form1
         Dim BoolbtnTDD As Boolean = False
         If Data.GetUpperBound(0) > 0 Then
             Dialog4.StartPosition = FormStartPosition.Manual
-            Dialog4.Left = Me.Left + (Me.Width - Dialog2.Width) \ 2
-            Dialog4.Top = Me.Top + (Me.Height - Dialog2.Height) \ 2
+            Dialog4.Left = Me.Left + (Me.Width - Dialog4.Width) \ 2
+            Dialog4.Top = Me.Top + (Me.Height - Dialog4.Height) \ 2
             Dialog4.Owner = Me
             Dialog4.Title = "Open Project"
             Dialog4.Dialog = "Reset data and Open Project ?"

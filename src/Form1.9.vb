@@ -16,8 +16,10 @@ Partial Public Class Form1
             nodeCB = New SolidBrush(NodeColor(i))
             g.FillRectangle(nodeCB, 0, 0, 15, 15)
             ColorBMP(i) = bit
-            ' The bitmaps stay alive for the menu items to display; only the Graphics is released.
+            ' The bitmaps stay alive for the menu items to display; the Graphics and brush are
+            ' released.
             g.Dispose()
+            nodeCB.Dispose()
         Next
         Context1C1.Image = ColorBMP(0)
         Context1C2.Image = ColorBMP(1)
