@@ -191,17 +191,20 @@ Partial Public Class Form1
                 End Select
                 plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
 
-                ' Starting index is clamped at 0. Points outside the window are still drawn and
-                ' masked later.
-                j = CInt(Math.Max(Math.Floor(X1 - pmin) - 1, 0))
+                ' Starting index, in samples, is one before the window's left edge, clamped at 0.
+                ' Points outside the window are still drawn and masked later.
+                j = CInt(Math.Max(Math.Floor((X1 - pmin) / Xscale) - 1, 0))
                 ' Each step joins point j to point j + lnsize1. The loop ends once the next point
                 ' would pass the array end.
                 Do While j + lnsize1 <= arr.GetUpperBound(0)
                     ' On a log axis the sample shift multiplies, which moves the curve by a
                     ' constant distance. On a linear axis it adds. In log mode every plotted value
-                    ' times shift must be positive, since PYW2P takes its Log10.
+                    ' times shift must be positive, since PYW2P takes its Log10, so a segment that
+                    ' ends at or below 0 is left out.
                     If flag = True Then
-                        e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, textposx, textposy), PYW2P(arr(j) * shift, Y1, Y2, bottompos, gheight, gwidth, True), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, textposx, textposy), PYW2P(arr(j + lnsize1) * shift, Y1, Y2, bottompos, gheight, gwidth, True))
+                        If arr(j) * shift > 0 And arr(j + lnsize1) * shift > 0 Then
+                            e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, textposx, textposy), PYW2P(arr(j) * shift, Y1, Y2, bottompos, gheight, gwidth, True), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, textposx, textposy), PYW2P(arr(j + lnsize1) * shift, Y1, Y2, bottompos, gheight, gwidth, True))
+                        End If
                     Else
                         e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, textposx, textposy), PYW2P(arr(j) + shift, Y1, Y2, bottompos, gheight, gwidth, False), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, textposx, textposy), PYW2P(arr(j + lnsize1) + shift, Y1, Y2, bottompos, gheight, gwidth, False))
                     End If

@@ -469,12 +469,16 @@ Public Class Plot
                 Else
                     k = 1
                 End If
-                j = Math.Max(Math.Floor(xmin - ts) - 1, 0)
+                ' Starts one sample before the left edge of the view, or at the first sample.
+                j = Math.Max(Math.Floor((xmin - ts) / res) - 1, 0)
                 Do While j + k <= range.GetUpperBound(0)
                     ' Shift is multiplied in log scale, which moves the curve by a fixed distance
-                    ' on the log axis, and added in linear scale.
+                    ' on the log axis, and added in linear scale. A log axis has no place for a
+                    ' value at or below 0, so a segment that ends at one is left out.
                     If Logplot Then
-                        e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(range(j) * shift), XW2P(ts + (res * (j + k))), YW2P(range(j + k) * shift))
+                        If range(j) * shift > 0 And range(j + k) * shift > 0 Then
+                            e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(range(j) * shift), XW2P(ts + (res * (j + k))), YW2P(range(j + k) * shift))
+                        End If
                     Else
                         e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(range(j) + shift), XW2P(ts + (res * (j + k))), YW2P(range(j + k) + shift))
                     End If

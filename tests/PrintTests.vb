@@ -49,6 +49,18 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub ACurveOfCoarseStepsStartsAtTheLeftEdgeOfTheShownRange()
+        Using h As New Harness
+            ' 200 samples 2 ps apart, shown from 100 ps: the curve reaches the plot box's left edge.
+            h.CallPrivate("OpenTDD", New Object() {New String() {Harness.TempFile("coarse.txt", "# coarse" & vbLf & String.Join(vbLf, Enumerable.Range(0, 200).Select(Function(i) (i * 2) & "," & Str(Math.Sin(i / 10.0)).Trim())) & vbLf)}})
+            h.Form.graph0.WXmin = 100
+            WindowsApplication1.My.MySettings.Default.Print_Legend = 0
+            Dim page As Bitmap = PrintPage(h)
+            Assert.True(Enumerable.Range(100, 650).Any(Function(y) IsBlue(page.GetPixel(156, y))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyOrReversedRangeOrALogAxisFromZeroDrawsNothingAndSaysDataRangeError()
         Using h As New Harness
             h.OpenPulse("range.txt", 40, 10)

@@ -57,6 +57,19 @@ Public Class ViewTests
     End Sub
 
     <Fact>
+    Public Sub TheLogAxisLeavesOutPowersAt0()
+        Using h As New Harness
+            ' A blocked beam: every sample 0, so every power of its transform is 0.
+            h.CallPrivate("OpenTDD", New Object() {New String() {Harness.TempFile("blocked.txt", "# blocked" & vbLf & String.Join(vbLf, Enumerable.Range(0, 40).Select(Function(i) Str(i * 0.1).Trim() & ",0")) & vbLf)}})
+            h.Form.ButtonFT.PerformClick()
+            Assert.Equal(1, h.Form.TabControl1.SelectedIndex)
+            Using image As New Bitmap(h.Form.graph1.Width, h.Form.graph1.Height)
+                h.Form.graph1.DrawToBitmap(image, h.Form.graph1.ClientRectangle)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ShowAllFitsLinearAndLogAxesWithTheirMargins()
         Using h As New Harness
             h.OpenSpectrum("small.txt", 40, Function(i) 2.0, Function(i) 0.0)
