@@ -93,7 +93,7 @@ Partial Public Class Form1
 
         ' graph is indexed by tab, so its order must match the tabs.
         Dim image As New Bitmap(graph(TabControl1.SelectedIndex).Width, graph(TabControl1.SelectedIndex).Height)
-        graph(TabControl1.SelectedIndex).DrawToBitmap(image, graph(TabControl1.SelectedIndex).Bounds)
+        graph(TabControl1.SelectedIndex).DrawToBitmap(image, graph(TabControl1.SelectedIndex).ClientRectangle)
         ' The clipboard keeps the bitmap itself (Mono hands it on only when asked), so it is not
         ' disposed here.
         Clipboard.SetData(DataFormats.Bitmap, image)
@@ -170,6 +170,7 @@ Partial Public Class Form1
             Dim pvdlg As New System.Windows.Forms.PrintPreviewDialog()
             pvdlg.Document = pd
             pvdlg.ShowDialog()
+            pvdlg.Dispose()
         Else
             ' Reverses the scaling on cancel so 127 returns to 50.
             If RegionInfo.CurrentRegion.IsMetric = True Then

@@ -22,7 +22,7 @@ Partial Public Class Form1
         Dim tsize As SizeF
         Dim sformat As StringFormat
         Dim textposx, textposy, lnsize1, lnsize2, gwidth, gheight, yscale1 As Integer
-        Dim ps As Font
+        Dim ps As Font = Nothing
         Dim ifo As Integer
 
         ' Mono's printer graphics place text in points while lines follow the page unit. Drawing
@@ -358,6 +358,8 @@ Partial Public Class Form1
         e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plotytitle, My.Settings.Graph_YFont, Brushes.Black, -(bottompos + gheight - gwidth + tsize.Width) / 2, textposx - yscale1 - tsize.Height - 5)
         ' Undo the rotation so the Graphics transform is left as it was.
         e.Graphics.RotateTransform(90)
+        plotline.Dispose()
+        If ps IsNot Nothing Then ps.Dispose()
 
         ' The whole graph always fits on one page.
         e.HasMorePages = False

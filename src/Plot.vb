@@ -334,8 +334,8 @@ Public Class Plot
         End If
         Return wy
     End Function
-    Public Function P2W(ByVal L As Point) As Point
-        Dim WL As Point
+    Public Function P2W(ByVal L As Point) As PointF
+        Dim WL As PointF
         WL.X = XP2W(L.X)
         WL.Y = YP2W(L.Y)
         Return WL
@@ -351,6 +351,7 @@ Public Class Plot
             Dim fnt As New Font("Times New Roman", 24.0F, Drawing.FontStyle.Italic)
             e.Graphics.DrawString("Data Range Error", fnt, Brushes.LightGray, (Width - 300) / 2, (Height - 12) / 2)
             fnt.Dispose()
+            sf.Dispose()
             Exit Sub
         ElseIf ymin = ymax Then
             ymin -= 1
@@ -360,6 +361,7 @@ Public Class Plot
             Dim fnt As New Font("Times New Roman", 24.0F, Drawing.FontStyle.Italic)
             e.Graphics.DrawString("Error: Minimum y < 0", fnt, Brushes.LightGray, (Width - 300) / 2, (Height - 12) / 2)
             fnt.Dispose()
+            sf.Dispose()
             Exit Sub
         End If
         xTP = calcTPos(xmin, xmax)
@@ -547,6 +549,7 @@ Public Class Plot
         SF2 = e.Graphics.MeasureString(ytitle, My.Settings.Graph_YFont, 1000, sf)
         e.Graphics.DrawString(ytitle, My.Settings.Graph_YFont, Brushes.Black, -(Height + SF2.Width) / 2, ofstX1 - yw - SF2.Height - 3)
         e.Graphics.RotateTransform(90)
+        sf.Dispose()
     End Sub
 
 End Class
