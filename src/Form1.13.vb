@@ -233,6 +233,7 @@ Partial Public Class Form1
         Dim v, nx, kx As Double
         Dim ph(1) As Double
         Dim finish As Boolean = False
+        Dim passes As Integer = 0
         ' Fixed-point iteration: each pass feeds the last n and k into Refterm1 and solves the
         ' phase and amplitude equations again. The loop ends only when n changes by less than
         ' nk_syuusoku or when the limits below are passed; k is never tested for convergence.
@@ -250,8 +251,10 @@ Partial Public Class Form1
             n = nx
             k = kx
             ' The limits are checked after the update, so a pass that converges beyond them also
-            ' returns Nothing. The caller treats Nothing as abort.
-            If (n > 1000000 Or k > 100000) Then
+            ' returns Nothing. The caller treats Nothing as abort. They hold either way from 0, NaN
+            ' fails them, and a point not settled after 1000 passes is given up as well.
+            passes += 1
+            If Not (Math.Abs(n) <= 1000000 And Math.Abs(k) <= 100000) Or passes > 1000 Then
                 MsgBox("Parameter Overflow")
                 Return Nothing
             End If

@@ -123,6 +123,25 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub APointThatDoesNotSettleEndsTheCalculationWithParameterOverflow()
+        Using h As New Harness
+            ' A 0.1 mm wafer, n = 3.4 and k = 0.01, with one echo: at 0.05 THz the iteration swings
+            ' and never settles.
+            Dim v As Func(Of Integer, Double) = Function(i) 2 * Math.PI * i * 0.05 * 0.1 / 0.299792458
+            Dim t As Func(Of Integer, Double()) = Function(i) CType(h.CallPrivate("Refterm1", 3.4, 0.01, v(i), 1.0F), Double())
+            h.OpenSpectrum("reference.txt", 40, Function(i) 1.0, Function(i) 0.0)
+            h.OpenSpectrum("wafer.txt", 40, Function(i) t(i)(0) ^ 2 * Math.Exp(-2 * 0.01 * v(i)), Function(i) 2.4 * v(i) - t(i)(1))
+            h.Form.TextBox3.Text = "0.1"
+            h.Form.NumericUpDown5.Value = 1
+            h.Form.ComboBox4.SelectedIndex = 0
+            Dim said As List(Of String) = Harness.CloseMessageBox()
+            h.Form.ButtonNK.PerformClick()
+            Assert.Equal(New String() {"Parameter Overflow"}, said.ToArray())
+            Assert.Null(Module1.Data(2).NKData.n)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ASampleEqualToItsReferenceHasN1AndK0()
         Using h As New Harness
             Dim power As Func(Of Integer, Double) = Function(i) 1 + Math.Sin(i)
