@@ -443,10 +443,11 @@ Private Sub TDFileSave(ByVal filename As String, ByVal datano As Integer)
                 s.Close()
             End If
 
+            ' Numbers take a decimal point in every locale, as the comma parts the columns.
             For red = 0 To Data(datano).TDData.intensity.GetUpperBound(0)
-                writer.Write((Data(datano).TDData.tMin + Data(datano).TDData.res * red) _
+                writer.Write((Data(datano).TDData.tMin + Data(datano).TDData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).TDData.intensity(red)) _
+                    & (Data(datano).TDData.intensity(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using
@@ -473,11 +474,11 @@ Private Sub FTFileSave(ByVal filename As String, ByVal datano As Integer)
             End If
 
             For red = 0 To Data(datano).FTData.sbs.GetUpperBound(0)
-                writer.Write((Data(datano).FTData.fMin + Data(datano).FTData.res * red) _
+                writer.Write((Data(datano).FTData.fMin + Data(datano).FTData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).FTData.sbs(red)) _
+                    & (Data(datano).FTData.sbs(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).FTData.phase(red)) _
+                    & (Data(datano).FTData.phase(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using
@@ -505,9 +506,9 @@ Private Sub ABFileSave(ByVal filename As String, ByVal datano As Integer)
             End If
 
             For red = 0 To Data(datano).ABData.abs.GetUpperBound(0)
-                writer.Write((Data(datano).ABData.fMin + Data(datano).ABData.res * red) _
+                writer.Write((Data(datano).ABData.fMin + Data(datano).ABData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).ABData.abs(red)) _
+                    & (Data(datano).ABData.abs(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using

@@ -27,9 +27,10 @@ Partial Public Class Form1
                 ' The row count comes from n, so k must hold at least as many values.
                 For I As Integer = 0 To Data(datano).NKData.n.GetUpperBound(0)
                     ' Rows are frequency,n,k with frequency = fMin + res * I. For example, fMin
-                    ' 0.1 and res 0.01 give 0.13 at I = 3.
-                    filewrite.Write(Data(datano).NKData.fMin + Data(datano).NKData.res * I & "," & Data(datano).NKData.n(I) _
-                        & "," & Data(datano).NKData.k(I) & System.Environment.NewLine)
+                    ' 0.1 and res 0.01 give 0.13 at I = 3. Numbers take a decimal point in every
+                    ' locale, as the comma parts the columns.
+                    filewrite.Write((Data(datano).NKData.fMin + Data(datano).NKData.res * I).ToString(CultureInfo.InvariantCulture) & "," & Data(datano).NKData.n(I).ToString(CultureInfo.InvariantCulture) _
+                        & "," & Data(datano).NKData.k(I).ToString(CultureInfo.InvariantCulture) & System.Environment.NewLine)
                 Next
 
             End Using

@@ -19,27 +19,31 @@ Public Class DataAndProjectTests
             h.Form.ButtonNK.PerformClick()
             h.OpenPulse("pulse.txt", 40, 10)
             Dim sample As Spectrum = Module1.Data(2)
-
             Dim td As String = Harness.FreshPath("pulse_TD.dat")
+            Dim ft As String = Harness.FreshPath("sample_FT.dat")
+            Dim ab As String = Harness.FreshPath("sample_ABS.dat")
+            Dim nk As String = Harness.FreshPath("sample_nk.dat")
+            ' Saved where a comma is the decimal mark, the numbers still take a point.
+            Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
             h.CallPrivate("TDFileSave", td, 3)
+            h.CallPrivate("FTFileSave", ft, 2)
+            h.CallPrivate("ABFileSave", ab, 2)
+            h.CallPrivate("NKFileSave", nk, 2)
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+
             h.CallPrivate("OpenTDD", New Object() {New String() {td}})
             Harness.AssertClose(Module1.Data(3).TDData.intensity, Module1.Data(4).TDData.intensity)
             Assert.Equal(Module1.Data(3).TDData.res, Module1.Data(4).TDData.res, 9)
 
-            Dim ft As String = Harness.FreshPath("sample_FT.dat")
-            h.CallPrivate("FTFileSave", ft, 2)
             h.CallPrivate("OpenFT", New Object() {New String() {ft}})
             Harness.AssertClose(sample.FTData.sbs, Module1.Data(5).FTData.sbs)
             Harness.AssertClose(sample.FTData.phase, Module1.Data(5).FTData.phase)
 
-            Dim ab As String = Harness.FreshPath("sample_ABS.dat")
-            h.CallPrivate("ABFileSave", ab, 2)
             Dim abRows = Numbers(ab)
             Harness.AssertClose(sample.ABData.abs, abRows.Select(Function(r) r(1)).ToArray())
             Assert.Equal(0.05 * 7, abRows(7)(0), 9)
 
-            Dim nk As String = Harness.FreshPath("sample_nk.dat")
-            h.CallPrivate("NKFileSave", nk, 2)
             Dim nkRows = Numbers(nk)
             Harness.AssertClose(sample.NKData.n, nkRows.Select(Function(r) r(1)).ToArray())
             Harness.AssertClose(sample.NKData.k, nkRows.Select(Function(r) r(2)).ToArray())
