@@ -312,7 +312,7 @@ Partial Public Class Dialog2
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim FBD As New FolderBrowserDialog
         FBD.Description = "Default Path"
-        FBD.SelectedPath = (5)
+        FBD.SelectedPath = TextBox2.Text
         If FBD.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TextBox2.Text = FBD.SelectedPath
         End If
