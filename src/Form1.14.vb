@@ -67,14 +67,16 @@ Partial Public Class Form1
     End Structure
 
     ''' <summary>
-    ''' Lets a project file name only Proj and the structures it holds; a file that names any
-    ''' other type is refused before anything of that type is made.
+    ''' Lets a project file name only Proj, the structures it holds and arrays of them or of plain
+    ''' numbers; a file that names any other type is refused before anything of that type is made.
     ''' </summary>
     Private Class ProjBinder
         Inherits System.Runtime.Serialization.SerializationBinder
         Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
-            For Each t As Type In New Type() {GetType(Proj), GetType(Spectrum), GetType(TDD), GetType(FT), GetType(Abs), GetType(nk)}
-                If typeName = t.FullName Then Return t
+            ' An array comes by its own name, such as Module1+Spectrum[] or System.Double[,][].
+            Dim element As String = typeName.Split("["c)(0)
+            For Each t As Type In New Type() {GetType(Proj), GetType(Spectrum), GetType(TDD), GetType(FT), GetType(Abs), GetType(nk), GetType(Double), GetType(Integer)}
+                If element = t.FullName Then Return t.Assembly.GetType(typeName, True)
             Next
             Throw New System.Runtime.Serialization.SerializationException("Not a project type: " & typeName)
         End Function
