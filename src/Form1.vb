@@ -145,6 +145,11 @@ Partial Public Class Form1
     Friend WithEvents Context2ShowAll As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Context2Move As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    ''' <summary>
+    ''' This field is Public, unlike the Friend fields around it, so code outside this assembly can
+    ''' reach it; renaming it or changing its type can break such callers.
+    ''' </summary>
+    Public WithEvents ImageList2 As System.Windows.Forms.ImageList
 
     ''' <summary>
     ''' Point is a structure, so both start as (0, 0) rather than Nothing; a drag that reads them

@@ -1,8 +1,0 @@
-Imports System.Drawing.Drawing2D
-
-
-Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-
-End Class
