@@ -239,7 +239,7 @@ Partial Public Class Form1
         ' nk_syuusoku or when the limits below are passed; k is never tested for convergence.
         While finish = False
             '-----refractive index of the sample and refection coefficients of the sample measurement
-            v = (2 * PI * thickness * freq) / 0.299792458
+            v = (2 * PI * thickness * freq) / VC
             ' n = 1 + (sample phase - reference phase + arg of the slab term) / v.
             nx = ((srcP - refP + Refterm1(n, k, v, CInt(NumericUpDown5.Value))(1)) / v) + 1
             ' k comes from the power ratio divided by |slab term|², over 2v. A ratio of e^-1

@@ -60,17 +60,17 @@ Private Function TDDFileLoad(ByVal filename As String) As TDD
                                 Case 1 'time(ps)
                                     TDDFileLoad.tMin = (linedata(My.Settings.File_Ltime - 1)) * 10 ^ (-3)
                                 Case 2 'length(um)
-                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 2 * 10 ^ (-3) / 0.299792458
+                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 2 * 10 ^ (-3) / VC
                                 Case 3 'length(mm)
-                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 4 * 10 ^ (-3) / 0.299792458
+                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 4 * 10 ^ (-3) / VC
                                 Case 4
-                                    ' 0.299792458 is the speed of light in mm/ps (equal to um/fs).
+                                    ' VC, 0.299792458, is the speed of light in mm/ps (equal to um/fs).
                                     ' A stage position in mm times 2/c becomes a delay in ps.
                                     ' Example: 0.3 mm * 2 / 0.2998 = 2.001. Cases 3 and 5 use 4
                                     ' instead of 2, and cases 2 and 3 add the 10^-3 scale.
-                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 2 / 0.299792458
+                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 2 / VC
                                 Case 5
-                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 4 / 0.299792458
+                                    TDDFileLoad.tMin = linedata(My.Settings.File_Ltime - 1) * 4 / VC
                             End Select
                             max_val = linedata(My.Settings.File_Lsig - 1)
                             max_no = 0
@@ -116,13 +116,13 @@ Private Function TDDFileLoad(ByVal filename As String) As TDD
         Case 1 'time(ps)
             TDDFileLoad.tMax = (linedata(My.Settings.File_Ltime - 1)) * 10 ^ (-3)
         Case 2 'length(um)
-            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 2 * 10 ^ (-3) / 0.299792458
+            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 2 * 10 ^ (-3) / VC
         Case 3 'length(mm)
-            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 4 * 10 ^ (-3) / 0.299792458
+            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 4 * 10 ^ (-3) / VC
         Case 4
-            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 2 / 0.299792458
+            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 2 / VC
         Case 5
-            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 4 / 0.299792458
+            TDDFileLoad.tMax = linedata(My.Settings.File_Ltime - 1) * 4 / VC
     End Select
     ' Trims the oversized buffer down to the rows actually read.
     ReDim Preserve TDDFileLoad.intensity(fileline - 1)

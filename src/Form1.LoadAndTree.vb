@@ -74,12 +74,12 @@ Partial Public Class Form1
         SplitContainer6.Panel1.Controls.Add(infobox(5))
 
         ' Each graph's data source index equals its tab index.
-        graph(0).Datasouece = 0
-        graph(1).Datasouece = 1
-        graph(2).Datasouece = 2
-        graph(3).Datasouece = 3
-        graph(4).Datasouece = 4
-        graph(5).Datasouece = 5
+        graph(0).Datasource = 0
+        graph(1).Datasource = 1
+        graph(2).Datasource = 2
+        graph(3).Datasource = 3
+        graph(4).Datasource = 4
+        graph(5).Datasource = 5
         ' The single-beam spectrum tab is plotted on a log scale.
         graph(1).Logplot = True
 

@@ -46,7 +46,7 @@ Partial Public Class Form1
         Y1 = graph(TabControl1.SelectedIndex).WYmin
         Y2 = graph(TabControl1.SelectedIndex).WYmax
         flag = graph(TabControl1.SelectedIndex).Logplot
-        Xax = graph(TabControl1.SelectedIndex).Datasouece
+        Xax = graph(TabControl1.SelectedIndex).Datasource
 
         lnsize = 1
         ticklen = 8

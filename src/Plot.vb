@@ -30,7 +30,7 @@ Public Class Plot
     Private ticksize As Integer, tickwidth As Integer
     Private title As String, xtitle As String, ytitle As String
     Private datasrc As Integer = -1, pno As Integer = 0
-    Public Property Datasouece() As Integer
+    Public Property Datasource() As Integer
         Get
             Return datasrc
         End Get
