@@ -1,109 +1,97 @@
-Imports Microsoft.Win32
-Imports System.Drawing.Printing
-Imports System.Runtime.InteropServices.Marshal
-Imports System.Runtime.InteropServices
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-
-#Region " Vars and Functions "
-
-
-
-#End Region
 
 #Region " Zoom Etc. "
 
     Private Sub Show_all(ByVal Sender As Object, ByVal e As System.EventArgs) Handles TSButtonShowAll.Click, Context2ShowAll.Click
-        Dim n As Integer, xM As Double, xm_ As Double, yM As Double, ym_ As Double
-        Dim Xmin As Double, Xmax As Double
+        Dim n As Integer, curveYmin As Double
         Dim Ymin As Double, Ymax As Double
-        Dim tmp As Double, tmp_ As Double, tmp__ As Double
+        Dim Xmin As Double, Xmax As Double
+        Dim curveXmax As Double, curveXmin As Double, curveYmax As Double
         'Select graph
         Select Case TabControl1.SelectedIndex
             ' Plotorder(tab) lists curves from index 1 onward. The first curve seeds the limits,
             ' and the loop below widens them with the rest.
             Case 0
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.tMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.tMax
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iShift
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.tMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.tMax
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).TDData.iShift
             Case 1
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMax
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMax
                 ' On the frequency tab the vertical shift is a factor, so it multiplies the
                 ' limits. On the other tabs it is added.
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sMax * Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sMin * Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sShift
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sMax * Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sMin * Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.sShift
             Case 2
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMax
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pShift
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.fMax
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).FTData.pShift
             Case 3
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.fMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.fMax
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aShift
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.fMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.fMax
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).ABData.aShift
             Case 4
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMax
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nShift
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMax
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.nShift
             Case 5
-                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMin
-                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMax
-                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kShift
-                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kShift
+                Xmin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMin
+                Xmax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.fMax
+                Ymax = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kMax + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kShift
+                Ymin = Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kMin + Data(Plotorder(TabControl1.SelectedIndex)(1)).NKData.kShift
         End Select
         If Plotorder(TabControl1.SelectedIndex).GetUpperBound(0) > 1 Then
             For n = 2 To Plotorder(TabControl1.SelectedIndex).GetUpperBound(0)
                 Select Case TabControl1.SelectedIndex
                     Case 0
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.tMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.tMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.tMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.tMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).TDData.iShift
                     Case 1
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sMax * Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sMin * Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sMax * Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sMin * Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.sShift
                     Case 2
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.fMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).FTData.pShift
                     Case 3
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.fMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.fMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.fMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.fMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).ABData.aShift
                     Case 4
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.nShift
                     Case 5
-                        tmp_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMin
-                        tmp = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMax
-                        tmp__ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kShift
-                        xm_ = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kShift
+                        curveXmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMin
+                        curveXmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.fMax
+                        curveYmax = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kMax + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kShift
+                        curveYmin = Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kMin + Data(Plotorder(TabControl1.SelectedIndex)(n)).NKData.kShift
                 End Select
-                If tmp_ < Ymin Then Ymin = tmp_
-                If tmp > Ymax Then Ymax = tmp
-                If xm_ < Xmin Then Xmin = xm_
-                If tmp__ > Xmax Then Xmax = tmp__
+                If curveXmin < Xmin Then Xmin = curveXmin
+                If curveXmax > Xmax Then Xmax = curveXmax
+                If curveYmin < Ymin Then Ymin = curveYmin
+                If curveYmax > Ymax Then Ymax = curveYmax
             Next
         End If
-        ' The Ymin/Ymax pair holds the horizontal range (time or frequency) and the Xmin/Xmax pair
-        ' holds the vertical range, so they are written crosswise into the axis box.
-        axisbox(TabControl1.SelectedIndex).Xmin = Ymin
-        axisbox(TabControl1.SelectedIndex).Xmax = Ymax
+        ' Xmin and Xmax hold the horizontal range (time or frequency), Ymin and Ymax the vertical.
+        axisbox(TabControl1.SelectedIndex).Xmin = Xmin
+        axisbox(TabControl1.SelectedIndex).Xmax = Xmax
         If graph(TabControl1.SelectedIndex).Logplot Then
             ' On a log plot the margin is a factor, so a data range of 2 to 50 shows as 1.6 to 60.
-            axisbox(TabControl1.SelectedIndex).Ymax = Xmax * 1.2
-            axisbox(TabControl1.SelectedIndex).Ymin = Xmin * 0.8
+            axisbox(TabControl1.SelectedIndex).Ymax = Ymax * 1.2
+            axisbox(TabControl1.SelectedIndex).Ymin = Ymin * 0.8
         Else
             ' Tab 3 gets a fixed vertical range when Abs_Abs is off, whatever the data span.
             If TabControl1.SelectedIndex = 3 And Not My.Settings.Abs_Abs Then
@@ -111,8 +99,8 @@ Partial Public Class Form1
                 axisbox(TabControl1.SelectedIndex).Ymin = -5
             Else
                 ' A range of 0 to 10 with Graph_margin 0.05 shows as -0.5 to 10.5.
-                axisbox(TabControl1.SelectedIndex).Ymax = Xmax + (Xmax - Xmin) * My.Settings.Graph_margin
-                axisbox(TabControl1.SelectedIndex).Ymin = Xmin - (Xmax - Xmin) * My.Settings.Graph_margin
+                axisbox(TabControl1.SelectedIndex).Ymax = Ymax + (Ymax - Ymin) * My.Settings.Graph_margin
+                axisbox(TabControl1.SelectedIndex).Ymin = Ymin - (Ymax - Ymin) * My.Settings.Graph_margin
             End If
         End If
         axisboxChange()
@@ -315,21 +303,20 @@ Partial Public Class Form1
     ''' 6.
     ''' </summary>
     Private Sub ExpandGraph(ByVal cx As Double, ByVal cy As Double, ByVal rate As Double)
-        ' maxx holds WXmin, maxy holds WXmax, minx holds WYmin and miny holds WYmax.
-        Dim maxx As Double = graph(TabControl1.SelectedIndex).WXmin
-        Dim maxy As Double = graph(TabControl1.SelectedIndex).WXmax
-        Dim minx As Double = graph(TabControl1.SelectedIndex).WYmin
-        Dim miny As Double = graph(TabControl1.SelectedIndex).WYmax
-        axisbox(TabControl1.SelectedIndex).Xmin = cx - (cx - maxx) * rate
-        axisbox(TabControl1.SelectedIndex).Xmax = cx + (maxy - cx) * rate
+        Dim xmin As Double = graph(TabControl1.SelectedIndex).WXmin
+        Dim xmax As Double = graph(TabControl1.SelectedIndex).WXmax
+        Dim ymin As Double = graph(TabControl1.SelectedIndex).WYmin
+        Dim ymax As Double = graph(TabControl1.SelectedIndex).WYmax
+        axisbox(TabControl1.SelectedIndex).Xmin = cx - (cx - xmin) * rate
+        axisbox(TabControl1.SelectedIndex).Xmax = cx + (xmax - cx) * rate
         ' The frequency tab zooms vertically in log space, which needs cy and both limits above
-        ' zero. With cy = 10, minx = 1 and rate = 0.5, Ymin becomes 10/10^0.5, about 3.16.
+        ' zero. With cy = 10, ymin = 1 and rate = 0.5, Ymin becomes 10/10^0.5, about 3.16.
         If TabControl1.SelectedIndex = 1 Then
-            axisbox(TabControl1.SelectedIndex).Ymin = cy / (cy / minx) ^ rate
-            axisbox(TabControl1.SelectedIndex).Ymax = cy * (miny / cy) ^ rate
+            axisbox(TabControl1.SelectedIndex).Ymin = cy / (cy / ymin) ^ rate
+            axisbox(TabControl1.SelectedIndex).Ymax = cy * (ymax / cy) ^ rate
         Else
-            axisbox(TabControl1.SelectedIndex).Ymin = cy - (cy - minx) * rate
-            axisbox(TabControl1.SelectedIndex).Ymax = cy + (miny - cy) * rate
+            axisbox(TabControl1.SelectedIndex).Ymin = cy - (cy - ymin) * rate
+            axisbox(TabControl1.SelectedIndex).Ymax = cy + (ymax - cy) * rate
         End If
         axisboxChange()
     End Sub
@@ -339,10 +326,6 @@ Partial Public Class Form1
     ''' factor and 1 means no vertical move.
     ''' </summary>
     Private Sub MoveGraph(ByVal dx As Double, ByVal dy As Double)
-        Dim maxx As Double = graph(TabControl1.SelectedIndex).WXmin
-        Dim maxy As Double = graph(TabControl1.SelectedIndex).WXmax
-        Dim minx As Double = graph(TabControl1.SelectedIndex).WYmin
-        Dim miny As Double = graph(TabControl1.SelectedIndex).WYmax
         axisbox(TabControl1.SelectedIndex).Xmin += dx
         axisbox(TabControl1.SelectedIndex).Xmax += dx
         If TabControl1.SelectedIndex = 1 Then
