@@ -4,16 +4,14 @@ Partial Public Class Form1
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim i As Integer
-        Dim Xax As Integer
+        Dim source As Integer
         Dim plotline As Pen
         Dim lnsize As Integer
         Dim j As Integer
-        Dim flag As Boolean
+        Dim logAxis As Boolean
         Dim leftpos, rightpos, toppos, bottompos As Integer
-        Dim plottt As Object
         Dim xp, yp As Integer
         Dim arr() As Double
-        Dim arro As Object
         Dim shift, X1, X2, Y1, Y2 As Double
         Dim tk(,), tn(,) As Double
         Dim ticklen, imgsize As Integer
@@ -21,9 +19,9 @@ Partial Public Class Form1
         Dim gstring As String
         Dim tsize As SizeF
         Dim sformat As StringFormat
-        Dim textposx, textposy, lnsize1, lnsize2, gwidth, gheight, yscale1 As Integer
+        Dim plotLeft, rightReserve, lnsize1, lnsize2, bottomReserve, plotTop, labelWidth As Integer
         Dim ps As Font = Nothing
-        Dim ifo As Integer
+        Dim minor As Integer
 
         ' Mono's printer graphics place text in points while lines follow the page unit. Drawing
         ' in points scaled to hundredths of an inch puts both where they belong (text prints a
@@ -40,35 +38,35 @@ Partial Public Class Form1
 
         ' graph is indexed by the selected tab, so tab order must match the order of the graph
         ' array.
-        plottt = graph(TabControl1.SelectedIndex)
         X1 = graph(TabControl1.SelectedIndex).WXmin
         X2 = graph(TabControl1.SelectedIndex).WXmax
         Y1 = graph(TabControl1.SelectedIndex).WYmin
         Y2 = graph(TabControl1.SelectedIndex).WYmax
-        flag = graph(TabControl1.SelectedIndex).Logplot
-        Xax = graph(TabControl1.SelectedIndex).Datasource
+        logAxis = graph(TabControl1.SelectedIndex).Logplot
+        source = graph(TabControl1.SelectedIndex).Datasource
 
         lnsize = 1
         ticklen = 8
         imgsize = 2
         lnsize1 = 1
         lnsize2 = 2
-        ' textposx is the left edge of the plot box. textposy is used as the width reserved at the
+        ' plotLeft is the left edge of the plot box. rightReserve is the width reserved at the
         ' right: 250 leaves room for a side legend (setting 1), 20 otherwise.
-        textposx = leftpos + 100
+        plotLeft = leftpos + 100
         If My.Settings.Print_Legend = 1 Then
-            textposy = 250
+            rightReserve = 250
         Else
-            textposy = 20
+            rightReserve = 20
         End If
-        ' gheight is the top edge of the plot box, 50 below the top margin. gwidth is the height
-        ' reserved at the bottom: 200 leaves room for a legend below (setting 2), 50 otherwise.
-        gheight = toppos + 50
+        ' plotTop is the top edge of the plot box, 50 below the top margin. bottomReserve is the
+        ' height reserved at the bottom: 200 leaves room for a legend below (setting 2), 50
+        ' otherwise.
+        plotTop = toppos + 50
 
         If My.Settings.Print_Legend = 2 Then
-            gwidth = 200
+            bottomReserve = 200
         Else
-            gwidth = 50
+            bottomReserve = 50
         End If
 
         ' Both spans must be strictly increasing, because PXW2P and PYW2P divide by xmax - xmin
@@ -78,7 +76,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        If flag Then
+        If logAxis Then
             ' The log axis takes Log10 of Y1, so the lower limit must be above zero.
             If Y1 <= 0 Then
                 MsgBox("Data Range Error", MsgBoxStyle.OkOnly, "Error")
@@ -90,7 +88,7 @@ Partial Public Class Form1
         ' Column 0 of each row holds a major tick and columns 1–4 hold minor ticks. Major ticks
         ' and labels start at row 1, while minor ticks are drawn from row 0.
         tk = graph(TabControl1.SelectedIndex).calcTPos(X1, X2)
-        If flag Then
+        If logAxis Then
             tn = graph(TabControl1.SelectedIndex).calcLLTPos(Y1, Y2)
         Else
             tn = graph(TabControl1.SelectedIndex).calcTPos(Y1, Y2)
@@ -99,97 +97,90 @@ Partial Public Class Form1
         plotline = New Pen(Color.LightBlue, lnsize)
         plotline.DashStyle = Drawing2D.DashStyle.Dash
         For i = 1 To tk.GetUpperBound(0)
-            xp = PXW2P(tk(i, 0), X1, X2, rightpos, textposx, textposy)
-            e.Graphics.DrawLine(plotline, xp, gheight, xp, bottompos - gwidth - ticklen)
+            xp = PXW2P(tk(i, 0), X1, X2, rightpos, plotLeft, rightReserve)
+            e.Graphics.DrawLine(plotline, xp, plotTop, xp, bottompos - bottomReserve - ticklen)
         Next i
 
 
         For i = 1 To tn.GetUpperBound(0)
-            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, gheight, gwidth, flag)
-            e.Graphics.DrawLine(plotline, rightpos - textposy, yp, textposx + ticklen, yp)
+            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, plotTop, bottomReserve, logAxis)
+            e.Graphics.DrawLine(plotline, rightpos - rightReserve, yp, plotLeft + ticklen, yp)
         Next i
         plotline.Color = System.Drawing.Color.Black
         plotline.DashStyle = Drawing2D.DashStyle.Solid
 
         For i = 1 To tk.GetUpperBound(0)
-            xp = PXW2P(tk(i, 0), X1, X2, rightpos, textposx, textposy)
-            e.Graphics.DrawLine(plotline, xp, bottompos - gwidth, xp, bottompos - gwidth - ticklen)
+            xp = PXW2P(tk(i, 0), X1, X2, rightpos, plotLeft, rightReserve)
+            e.Graphics.DrawLine(plotline, xp, bottompos - bottomReserve, xp, bottompos - bottomReserve - ticklen)
         Next i
 
         For i = 1 To tn.GetUpperBound(0)
-            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, gheight, gwidth, flag)
-            e.Graphics.DrawLine(plotline, textposx, yp, textposx + ticklen, yp)
+            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, plotTop, bottomReserve, logAxis)
+            e.Graphics.DrawLine(plotline, plotLeft, yp, plotLeft + ticklen, yp)
         Next i
 
         For i = 0 To tk.GetUpperBound(0)
-            For ifo = 1 To 4
-                xp = PXW2P(tk(i, ifo), X1, X2, rightpos, textposx, textposy)
-                e.Graphics.DrawLine(plotline, xp, bottompos - gwidth, xp, bottompos - gwidth - CInt(ticklen * 0.5))
+            For minor = 1 To 4
+                xp = PXW2P(tk(i, minor), X1, X2, rightpos, plotLeft, rightReserve)
+                e.Graphics.DrawLine(plotline, xp, bottompos - bottomReserve, xp, bottompos - bottomReserve - CInt(ticklen * 0.5))
             Next
         Next i
 
         For i = 0 To tn.GetUpperBound(0)
-            For ifo = 1 To 4
-                yp = PYW2P(tn(i, ifo), Y1, Y2, bottompos, gheight, gwidth, flag)
-                e.Graphics.DrawLine(plotline, textposx, yp, textposx + CInt(ticklen * 0.5), yp)
+            For minor = 1 To 4
+                yp = PYW2P(tn(i, minor), Y1, Y2, bottompos, plotTop, bottomReserve, logAxis)
+                e.Graphics.DrawLine(plotline, plotLeft, yp, plotLeft + CInt(ticklen * 0.5), yp)
             Next
         Next i
 
         plotline.Width = imgsize
         arr = Nothing
-        arro = Nothing
 
         ' Row 0 of each Plotorder entry is not a sample; samples start at index 1. An upper bound
         ' of 0 means nothing is plotted.
-        If Plotorder(Xax).GetUpperBound(0) > 0 Then
-            For i = 1 To Plotorder(Xax).GetUpperBound(0)
-                ' Xax picks the data set: 0 time signal, 1 spectrum, 2 phase, 3 absorption, 4 n, 5
+        If Plotorder(source).GetUpperBound(0) > 0 Then
+            For i = 1 To Plotorder(source).GetUpperBound(0)
+                ' source picks the data set: 0 time signal, 1 spectrum, 2 phase, 3 absorption, 4 n, 5
                 ' k.
-                Select Case Xax
+                Select Case source
                     Case 0
-                        pmin = Data(Plotorder(Xax)(i)).TDData.tMin
-                        pmax = Data(Plotorder(Xax)(i)).TDData.tMax
-                        Xscale = Data(Plotorder(Xax)(i)).TDData.res
-                        arr = Data(Plotorder(Xax)(i)).TDData.intensity
-                        arro = Data(Plotorder(Xax)(i)).TDData
-                        shift = Data(Plotorder(Xax)(i)).TDData.iShift
+                        pmin = Data(Plotorder(source)(i)).TDData.tMin
+                        pmax = Data(Plotorder(source)(i)).TDData.tMax
+                        Xscale = Data(Plotorder(source)(i)).TDData.res
+                        arr = Data(Plotorder(source)(i)).TDData.intensity
+                        shift = Data(Plotorder(source)(i)).TDData.iShift
                     Case 1
-                        pmin = Data(Plotorder(Xax)(i)).FTData.fMin
-                        pmax = Data(Plotorder(Xax)(i)).FTData.fMax
-                        Xscale = Data(Plotorder(Xax)(i)).FTData.res
-                        arr = Data(Plotorder(Xax)(i)).FTData.sbs
-                        arro = Data(Plotorder(Xax)(i)).FTData
-                        shift = Data(Plotorder(Xax)(i)).FTData.sShift
+                        pmin = Data(Plotorder(source)(i)).FTData.fMin
+                        pmax = Data(Plotorder(source)(i)).FTData.fMax
+                        Xscale = Data(Plotorder(source)(i)).FTData.res
+                        arr = Data(Plotorder(source)(i)).FTData.sbs
+                        shift = Data(Plotorder(source)(i)).FTData.sShift
                     Case 2
-                        pmin = Data(Plotorder(Xax)(i)).FTData.fMin
-                        pmax = Data(Plotorder(Xax)(i)).FTData.fMax
-                        Xscale = Data(Plotorder(Xax)(i)).FTData.res
-                        arr = Data(Plotorder(Xax)(i)).FTData.phase
-                        arro = Data(Plotorder(Xax)(i)).FTData
-                        shift = Data(Plotorder(Xax)(i)).FTData.pShift
+                        pmin = Data(Plotorder(source)(i)).FTData.fMin
+                        pmax = Data(Plotorder(source)(i)).FTData.fMax
+                        Xscale = Data(Plotorder(source)(i)).FTData.res
+                        arr = Data(Plotorder(source)(i)).FTData.phase
+                        shift = Data(Plotorder(source)(i)).FTData.pShift
                     Case 3
-                        pmin = Data(Plotorder(Xax)(i)).ABData.fMin
-                        pmax = Data(Plotorder(Xax)(i)).ABData.fMax
-                        Xscale = Data(Plotorder(Xax)(i)).ABData.res
-                        arr = Data(Plotorder(Xax)(i)).ABData.abs
-                        arro = Data(Plotorder(Xax)(i)).ABData
-                        shift = Data(Plotorder(Xax)(i)).ABData.aShift
+                        pmin = Data(Plotorder(source)(i)).ABData.fMin
+                        pmax = Data(Plotorder(source)(i)).ABData.fMax
+                        Xscale = Data(Plotorder(source)(i)).ABData.res
+                        arr = Data(Plotorder(source)(i)).ABData.abs
+                        shift = Data(Plotorder(source)(i)).ABData.aShift
                     Case 4
-                        pmin = Data(Plotorder(Xax)(i)).NKData.fMin
-                        pmax = Data(Plotorder(Xax)(i)).NKData.fMax
-                        Xscale = Data(Plotorder(Xax)(i)).NKData.res
-                        arr = Data(Plotorder(Xax)(i)).NKData.n
-                        arro = Data(Plotorder(Xax)(i)).NKData
-                        shift = Data(Plotorder(Xax)(i)).NKData.nShift
+                        pmin = Data(Plotorder(source)(i)).NKData.fMin
+                        pmax = Data(Plotorder(source)(i)).NKData.fMax
+                        Xscale = Data(Plotorder(source)(i)).NKData.res
+                        arr = Data(Plotorder(source)(i)).NKData.n
+                        shift = Data(Plotorder(source)(i)).NKData.nShift
                     Case 5
-                        pmin = Data(Plotorder(Xax)(i)).NKData.fMin
-                        pmax = Data(Plotorder(Xax)(i)).NKData.fMax
-                        Xscale = Data(Plotorder(Xax)(i)).NKData.res
-                        arr = Data(Plotorder(Xax)(i)).NKData.k
-                        arro = Data(Plotorder(Xax)(i)).NKData
-                        shift = Data(Plotorder(Xax)(i)).NKData.kShift
+                        pmin = Data(Plotorder(source)(i)).NKData.fMin
+                        pmax = Data(Plotorder(source)(i)).NKData.fMax
+                        Xscale = Data(Plotorder(source)(i)).NKData.res
+                        arr = Data(Plotorder(source)(i)).NKData.k
+                        shift = Data(Plotorder(source)(i)).NKData.kShift
                 End Select
-                plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
+                plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
 
                 ' Starting index, in samples, is one before the window's left edge, clamped at 0.
                 ' Points outside the window are still drawn and masked later.
@@ -201,12 +192,12 @@ Partial Public Class Form1
                     ' constant distance. On a linear axis it adds. In log mode every plotted value
                     ' times shift must be positive, since PYW2P takes its Log10, so a segment that
                     ' ends at or below 0 is left out.
-                    If flag = True Then
+                    If logAxis = True Then
                         If arr(j) * shift > 0 And arr(j + lnsize1) * shift > 0 Then
-                            e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, textposx, textposy), PYW2P(arr(j) * shift, Y1, Y2, bottompos, gheight, gwidth, True), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, textposx, textposy), PYW2P(arr(j + lnsize1) * shift, Y1, Y2, bottompos, gheight, gwidth, True))
+                            e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, plotLeft, rightReserve), PYW2P(arr(j) * shift, Y1, Y2, bottompos, plotTop, bottomReserve, True), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, plotLeft, rightReserve), PYW2P(arr(j + lnsize1) * shift, Y1, Y2, bottompos, plotTop, bottomReserve, True))
                         End If
                     Else
-                        e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, textposx, textposy), PYW2P(arr(j) + shift, Y1, Y2, bottompos, gheight, gwidth, False), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, textposx, textposy), PYW2P(arr(j + lnsize1) + shift, Y1, Y2, bottompos, gheight, gwidth, False))
+                        e.Graphics.DrawLine(plotline, PXW2P(pmin + Xscale * j, X1, X2, rightpos, plotLeft, rightReserve), PYW2P(arr(j) + shift, Y1, Y2, bottompos, plotTop, bottomReserve, False), PXW2P(pmin + Xscale * (j + lnsize1), X1, X2, rightpos, plotLeft, rightReserve), PYW2P(arr(j + lnsize1) + shift, Y1, Y2, bottompos, plotTop, bottomReserve, False))
                     End If
                     j = j + lnsize1
                 Loop
@@ -216,33 +207,33 @@ Partial Public Class Form1
         ' Curves are drawn without clipping and can run past the frame. These white fills paint
         ' over everything outside the plot box. They must come after the curves and before the
         ' frame, legend and labels, or they would erase those too.
-        e.Graphics.FillRectangle(Brushes.White, 0, 0, rightpos, gheight)
-        e.Graphics.FillRectangle(Brushes.White, 0, bottompos - gwidth, rightpos, bottompos)
-        e.Graphics.FillRectangle(Brushes.White, 0, 0, textposx, bottompos)
-        e.Graphics.FillRectangle(Brushes.White, rightpos - textposy, 0, rightpos, bottompos)
+        e.Graphics.FillRectangle(Brushes.White, 0, 0, rightpos, plotTop)
+        e.Graphics.FillRectangle(Brushes.White, 0, bottompos - bottomReserve, rightpos, bottompos)
+        e.Graphics.FillRectangle(Brushes.White, 0, 0, plotLeft, bottompos)
+        e.Graphics.FillRectangle(Brushes.White, rightpos - rightReserve, 0, rightpos, bottompos)
         plotline.Color = System.Drawing.Color.Black
         plotline.Width = lnsize2
-        e.Graphics.DrawRectangle(plotline, textposx, gheight, rightpos - textposx - textposy, bottompos - gheight - gwidth)
+        e.Graphics.DrawRectangle(plotline, plotLeft, plotTop, rightpos - plotLeft - rightReserve, bottompos - plotTop - bottomReserve)
 
         If My.Settings.Print_Legend = 1 Then
-            e.Graphics.DrawRectangle(plotline, rightpos - textposy + 20, gheight, textposy - 20, bottompos - gheight - gwidth)
+            e.Graphics.DrawRectangle(plotline, rightpos - rightReserve + 20, plotTop, rightReserve - 20, bottompos - plotTop - bottomReserve)
         End If
         If My.Settings.Print_Legend = 2 Then
-            e.Graphics.DrawRectangle(plotline, textposx, bottompos - gwidth + 70, rightpos - textposx - textposy, gwidth - 70)
+            e.Graphics.DrawRectangle(plotline, plotLeft, bottompos - bottomReserve + 70, rightpos - plotLeft - rightReserve, bottomReserve - 70)
         End If
         If My.Settings.Print_Legend = 1 Then
             sformat.Trimming = StringTrimming.EllipsisCharacter
             ps = New Font("Arial", 10)
 
-            If Plotorder(Xax).GetUpperBound(0) > 0 Then
-                For i = 1 To Plotorder(Xax).GetUpperBound(0)
+            If Plotorder(source).GetUpperBound(0) > 0 Then
+                For i = 1 To Plotorder(source).GetUpperBound(0)
                     ' Stop listing once the next entry would pass the bottom of the plot box.
-                    If gheight + 20 * (i) + 10 > bottompos - gwidth Then
+                    If plotTop + 20 * (i) + 10 > bottompos - bottomReserve Then
                         Exit For
                     End If
-                    plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                    e.Graphics.DrawLine(plotline, rightpos - textposy + 30, gheight + 20 * i, rightpos - textposy + 50, gheight + 20 * i)
-                    e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(rightpos - textposy + 60, gheight + 20 * i - 10, 190, 20), sformat)
+                    plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                    e.Graphics.DrawLine(plotline, rightpos - rightReserve + 30, plotTop + 20 * i, rightpos - rightReserve + 50, plotTop + 20 * i)
+                    e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(rightpos - rightReserve + 60, plotTop + 20 * i - 10, 190, 20), sformat)
                 Next i
             End If
         End If
@@ -250,49 +241,49 @@ Partial Public Class Form1
             sformat.Trimming = StringTrimming.EllipsisCharacter
             ps = New Font("Arial", 10)
 
-            If Plotorder(Xax).GetUpperBound(0) > 0 Then
+            If Plotorder(source).GetUpperBound(0) > 0 Then
                 ' Bottom legend holds 6 entries per column, with columns 300 apart, and at most 3
                 ' columns. Samples after the 18th are not listed.
-                If Plotorder(Xax).GetUpperBound(0) < 7 Then
-                    For i = 1 To Plotorder(Xax).GetUpperBound(0)
-                        plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                        e.Graphics.DrawLine(plotline, textposx + 30, bottompos - gwidth + 65 + 20 * i, textposx + 50, bottompos - gwidth + 65 + 20 * i)
-                        e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 60, bottompos - gwidth + 65 + 20 * i - 10, 220, 20), sformat)
+                If Plotorder(source).GetUpperBound(0) < 7 Then
+                    For i = 1 To Plotorder(source).GetUpperBound(0)
+                        plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                        e.Graphics.DrawLine(plotline, plotLeft + 30, bottompos - bottomReserve + 65 + 20 * i, plotLeft + 50, bottompos - bottomReserve + 65 + 20 * i)
+                        e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 60, bottompos - bottomReserve + 65 + 20 * i - 10, 220, 20), sformat)
                     Next i
 
-                ElseIf Plotorder(Xax).GetUpperBound(0) < 13 Then
+                ElseIf Plotorder(source).GetUpperBound(0) < 13 Then
                     For i = 1 To 6
-                        plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                        e.Graphics.DrawLine(plotline, textposx + 30, bottompos - gwidth + 65 + 20 * i, textposx + 50, bottompos - gwidth + 65 + 20 * i)
-                        e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 60, bottompos - gwidth + 65 + 20 * i - 10, 220, 20), sformat)
+                        plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                        e.Graphics.DrawLine(plotline, plotLeft + 30, bottompos - bottomReserve + 65 + 20 * i, plotLeft + 50, bottompos - bottomReserve + 65 + 20 * i)
+                        e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 60, bottompos - bottomReserve + 65 + 20 * i - 10, 220, 20), sformat)
                     Next i
-                    For i = 7 To Plotorder(Xax).GetUpperBound(0)
-                        plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                        e.Graphics.DrawLine(plotline, textposx + 330, bottompos - gwidth + 65 + 20 * (i - 6), textposx + 350, bottompos - gwidth + 65 + 20 * (i - 6))
-                        e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 360, bottompos - gwidth + 65 + 20 * (i - 6) - 10, 220, 20), sformat)
+                    For i = 7 To Plotorder(source).GetUpperBound(0)
+                        plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                        e.Graphics.DrawLine(plotline, plotLeft + 330, bottompos - bottomReserve + 65 + 20 * (i - 6), plotLeft + 350, bottompos - bottomReserve + 65 + 20 * (i - 6))
+                        e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 360, bottompos - bottomReserve + 65 + 20 * (i - 6) - 10, 220, 20), sformat)
                     Next i
                 Else
                     For i = 1 To 6
-                        plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                        e.Graphics.DrawLine(plotline, textposx + 30, bottompos - gwidth + 65 + 20 * i, textposx + 50, bottompos - gwidth + 65 + 20 * i)
-                        e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 60, bottompos - gwidth + 65 + 20 * i - 10, 220, 20), sformat)
+                        plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                        e.Graphics.DrawLine(plotline, plotLeft + 30, bottompos - bottomReserve + 65 + 20 * i, plotLeft + 50, bottompos - bottomReserve + 65 + 20 * i)
+                        e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 60, bottompos - bottomReserve + 65 + 20 * i - 10, 220, 20), sformat)
                     Next i
                     For i = 7 To 12
-                        plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                        e.Graphics.DrawLine(plotline, textposx + 330, bottompos - gwidth + 65 + 20 * (i - 6), textposx + 350, bottompos - gwidth + 65 + 20 * (i - 6))
-                        e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 360, bottompos - gwidth + 65 + 20 * (i - 6) - 10, 220, 20), sformat)
+                        plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                        e.Graphics.DrawLine(plotline, plotLeft + 330, bottompos - bottomReserve + 65 + 20 * (i - 6), plotLeft + 350, bottompos - bottomReserve + 65 + 20 * (i - 6))
+                        e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 360, bottompos - bottomReserve + 65 + 20 * (i - 6) - 10, 220, 20), sformat)
                     Next i
-                    If Plotorder(Xax).GetUpperBound(0) < 19 Then
-                        For i = 13 To Plotorder(Xax).GetUpperBound(0)
-                            plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                            e.Graphics.DrawLine(plotline, textposx + 630, bottompos - gwidth + 65 + 20 * (i - 12), textposx + 650, bottompos - gwidth + 65 + 20 * (i - 12))
-                            e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 660, bottompos - gwidth + 65 + 20 * (i - 12) - 10, 220, 20), sformat)
+                    If Plotorder(source).GetUpperBound(0) < 19 Then
+                        For i = 13 To Plotorder(source).GetUpperBound(0)
+                            plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                            e.Graphics.DrawLine(plotline, plotLeft + 630, bottompos - bottomReserve + 65 + 20 * (i - 12), plotLeft + 650, bottompos - bottomReserve + 65 + 20 * (i - 12))
+                            e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 660, bottompos - bottomReserve + 65 + 20 * (i - 12) - 10, 220, 20), sformat)
                         Next i
                     Else
                         For i = 13 To 18
-                            plotline.Color = LineColor(Data(Plotorder(Xax)(i)).Color)
-                            e.Graphics.DrawLine(plotline, textposx + 630, bottompos - gwidth + 65 + 20 * (i - 12), textposx + 650, bottompos - gwidth + 65 + 20 * (i - 12))
-                            e.Graphics.DrawString(Data(Plotorder(Xax)(i)).name, ps, Brushes.Black, New RectangleF(textposx + 660, bottompos - gwidth + 65 + 20 * (i - 12) - 10, 220, 20), sformat)
+                            plotline.Color = LineColor(Data(Plotorder(source)(i)).Color)
+                            e.Graphics.DrawLine(plotline, plotLeft + 630, bottompos - bottomReserve + 65 + 20 * (i - 12), plotLeft + 650, bottompos - bottomReserve + 65 + 20 * (i - 12))
+                            e.Graphics.DrawString(Data(Plotorder(source)(i)).name, ps, Brushes.Black, New RectangleF(plotLeft + 660, bottompos - bottomReserve + 65 + 20 * (i - 12) - 10, 220, 20), sformat)
                         Next i
                     End If
                 End If
@@ -300,10 +291,10 @@ Partial Public Class Form1
         End If
         'plot
         tsize = e.Graphics.MeasureString(graph(TabControl1.SelectedIndex).Plottitle, My.Settings.Graph_TFont, 1000, sformat)
-        ' Centred over the plot box, not the page. For example, textposx 200, rightpos 800,
-        ' textposy 20 and title width 100 give x = (800 + 200 - 20 - 100) / 2 = 440, which centres
-        ' the title on 490.
-        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plottitle, My.Settings.Graph_TFont, Brushes.Black, ((rightpos + textposx - textposy - tsize.Width) / 2), gheight - tsize.Height - 10)
+        ' Centred over the plot box, not the page. For example, plotLeft 200, rightpos 800,
+        ' rightReserve 20 and title width 100 give x = (800 + 200 - 20 - 100) / 2 = 440, which
+        ' centres the title on 490.
+        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plottitle, My.Settings.Graph_TFont, Brushes.Black, ((rightpos + plotLeft - rightReserve - tsize.Width) / 2), plotTop - tsize.Height - 10)
 
         'date
         If My.Settings.Print_Date Then
@@ -316,46 +307,46 @@ Partial Public Class Form1
         'x title
         tsize = e.Graphics.MeasureString(graph(TabControl1.SelectedIndex).Plotxtitle, My.Settings.Graph_XFont, 1000, sformat)
         ' Placed below the tick labels, under the bottom edge of the plot box.
-        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plotxtitle, My.Settings.Graph_XFont, Brushes.Black, ((rightpos + textposx - textposy - tsize.Width) / 2), bottompos - gwidth + tsize.Height + 12)
+        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plotxtitle, My.Settings.Graph_XFont, Brushes.Black, ((rightpos + plotLeft - rightReserve - tsize.Width) / 2), bottompos - bottomReserve + tsize.Height + 12)
 
         'x label
 
         For i = 1 To tk.GetUpperBound(0)
             gstring = tk(i, 0)
-            xp = PXW2P(tk(i, 0), X1, X2, rightpos, textposx, textposy)
+            xp = PXW2P(tk(i, 0), X1, X2, rightpos, plotLeft, rightReserve)
             tsize = e.Graphics.MeasureString(gstring, My.Settings.Graph_LFont, 1000, sformat)
             ' Labels that would overhang the right margin are right-aligned to their tick. Labels
             ' that would overhang the plot's left edge are left-aligned to it. All others are
             ' centred.
             If xp + (tsize.Width) / 2 > rightpos Then
-                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp - tsize.Width, bottompos - gwidth + (tsize.Height) / 2 - 5)
-            ElseIf xp - (tsize.Width) / 2 < textposx Then
-                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp, bottompos - gwidth + (tsize.Height) / 2 - 5)
+                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp - tsize.Width, bottompos - bottomReserve + (tsize.Height) / 2 - 5)
+            ElseIf xp - (tsize.Width) / 2 < plotLeft Then
+                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp, bottompos - bottomReserve + (tsize.Height) / 2 - 5)
             Else
-                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp - tsize.Width / 2, bottompos - gwidth + (tsize.Height) / 2 - 5)
+                e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, xp - tsize.Width / 2, bottompos - bottomReserve + (tsize.Height) / 2 - 5)
             End If
         Next i
 
         'y label
-        yscale1 = 0
+        labelWidth = 0
         For i = 1 To tn.GetUpperBound(0)
             gstring = tn(i, 0)
-            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, gheight, gwidth, flag)
+            yp = PYW2P(tn(i, 0), Y1, Y2, bottompos, plotTop, bottomReserve, logAxis)
             tsize = e.Graphics.MeasureString(gstring, My.Settings.Graph_LFont, 1000, sformat)
-            ' yscale1 keeps the widest y label so the rotated y title can sit clear of all of
+            ' labelWidth keeps the widest y label so the rotated y title can sit clear of all of
             ' them.
-            If tsize.Width > yscale1 Then
-                yscale1 = tsize.Width
+            If tsize.Width > labelWidth Then
+                labelWidth = tsize.Width
             End If
-            e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, textposx - tsize.Width - 2, yp - (tsize.Height) / 2)
+            e.Graphics.DrawString(gstring, My.Settings.Graph_LFont, Brushes.Black, plotLeft - tsize.Width - 2, yp - (tsize.Height) / 2)
         Next i
         ' After a -90° rotation about the origin, drawn x becomes page -y and drawn y becomes page
-        ' x. So the negative x below centres the title vertically between gheight and bottompos -
-        ' gwidth.
+        ' x. So the negative x below centres the title vertically between plotTop and bottompos -
+        ' bottomReserve.
         e.Graphics.RotateTransform(-90)
 
         tsize = e.Graphics.MeasureString(graph(TabControl1.SelectedIndex).Plotytitle, My.Settings.Graph_YFont, 1000, sformat)
-        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plotytitle, My.Settings.Graph_YFont, Brushes.Black, -(bottompos + gheight - gwidth + tsize.Width) / 2, textposx - yscale1 - tsize.Height - 5)
+        e.Graphics.DrawString(graph(TabControl1.SelectedIndex).Plotytitle, My.Settings.Graph_YFont, Brushes.Black, -(bottompos + plotTop - bottomReserve + tsize.Width) / 2, plotLeft - labelWidth - tsize.Height - 5)
         ' Undo the rotation so the Graphics transform is left as it was.
         e.Graphics.RotateTransform(90)
         plotline.Dispose()
@@ -366,33 +357,33 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Maps a data x to a page x. width is the right edge coordinate, not a span. Example: x 5,
-    ''' range 0–10, width 800, ofleft 200, ofright 20 gives 580 * 0.5 + 200 = 490. xmax must exceed
+    ''' Maps a data x to a page x. right is the right edge coordinate, not a span. Example: x 5,
+    ''' range 0–10, right 800, ofleft 200, ofright 20 gives 580 * 0.5 + 200 = 490. xmax must exceed
     ''' xmin.
     ''' </summary>
-    Public Function PXW2P(ByVal x As Double, ByVal xmin As Double, ByVal xmax As Double, ByVal width As Integer, ByVal ofleft As Integer, ByVal ofright As Integer) As Integer
+    Public Function PXW2P(ByVal x As Double, ByVal xmin As Double, ByVal xmax As Double, ByVal right As Integer, ByVal ofleft As Integer, ByVal ofright As Integer) As Integer
 
         Dim xp As Integer
-        xp = CInt((width - ofleft - ofright) * (x - xmin) / (xmax - xmin)) + ofleft
+        xp = CInt((right - ofleft - ofright) * (x - xmin) / (xmax - xmin)) + ofleft
         Return xp
 
     End Function
 
     ''' <summary>
-    ''' Maps a data y to a page y with the axis inverted: ymin lands on height - ofbottom and ymax
+    ''' Maps a data y to a page y with the axis inverted: ymin lands on bottom - ofbottom and ymax
     ''' lands on oftop. With log set, y, ymin and ymax must all be positive. A zero or negative y
     ''' gives an infinite or NaN value that CInt cannot convert.
     ''' </summary>
-    Public Function PYW2P(ByVal y As Double, ByVal ymin As Double, ByVal ymax As Double, ByVal height As Integer, ByVal oftop As Integer, ByVal ofbottom As Integer, ByVal log As Boolean) As Integer
+    Public Function PYW2P(ByVal y As Double, ByVal ymin As Double, ByVal ymax As Double, ByVal bottom As Integer, ByVal oftop As Integer, ByVal ofbottom As Integer, ByVal log As Boolean) As Integer
         Dim yp As Integer
         Dim ymaxl, yminl As Double
         If log = True Then
             ymaxl = Math.Log10(ymax)
             yminl = Math.Log10(ymin)
             y = Math.Log10(y)
-            yp = height - ofbottom - CInt((height - oftop - ofbottom) * (y - yminl) / (ymaxl - yminl))
+            yp = bottom - ofbottom - CInt((bottom - oftop - ofbottom) * (y - yminl) / (ymaxl - yminl))
         Else
-            yp = height - ofbottom - CInt((height - oftop - ofbottom) * (y - ymin) / (ymax - ymin))
+            yp = bottom - ofbottom - CInt((bottom - oftop - ofbottom) * (y - ymin) / (ymax - ymin))
         End If
         Return yp
 
