@@ -15,7 +15,7 @@ Partial Public Class Form1
         Dim shift, X1, X2, Y1, Y2 As Double
         Dim tk(,), tn(,) As Double
         Dim ticklen, imgsize As Integer
-        Dim pmin, pmax, Xscale As Double
+        Dim pmin, Xscale As Double
         Dim gstring As String
         Dim tsize As SizeF
         Dim sformat As StringFormat
@@ -145,37 +145,31 @@ Partial Public Class Form1
                 Select Case source
                     Case 0
                         pmin = Data(Plotorder(source)(i)).TDData.tMin
-                        pmax = Data(Plotorder(source)(i)).TDData.tMax
                         Xscale = Data(Plotorder(source)(i)).TDData.res
                         arr = Data(Plotorder(source)(i)).TDData.intensity
                         shift = Data(Plotorder(source)(i)).TDData.iShift
                     Case 1
                         pmin = Data(Plotorder(source)(i)).FTData.fMin
-                        pmax = Data(Plotorder(source)(i)).FTData.fMax
                         Xscale = Data(Plotorder(source)(i)).FTData.res
                         arr = Data(Plotorder(source)(i)).FTData.sbs
                         shift = Data(Plotorder(source)(i)).FTData.sShift
                     Case 2
                         pmin = Data(Plotorder(source)(i)).FTData.fMin
-                        pmax = Data(Plotorder(source)(i)).FTData.fMax
                         Xscale = Data(Plotorder(source)(i)).FTData.res
                         arr = Data(Plotorder(source)(i)).FTData.phase
                         shift = Data(Plotorder(source)(i)).FTData.pShift
                     Case 3
                         pmin = Data(Plotorder(source)(i)).ABData.fMin
-                        pmax = Data(Plotorder(source)(i)).ABData.fMax
                         Xscale = Data(Plotorder(source)(i)).ABData.res
                         arr = Data(Plotorder(source)(i)).ABData.abs
                         shift = Data(Plotorder(source)(i)).ABData.aShift
                     Case 4
                         pmin = Data(Plotorder(source)(i)).NKData.fMin
-                        pmax = Data(Plotorder(source)(i)).NKData.fMax
                         Xscale = Data(Plotorder(source)(i)).NKData.res
                         arr = Data(Plotorder(source)(i)).NKData.n
                         shift = Data(Plotorder(source)(i)).NKData.nShift
                     Case 5
                         pmin = Data(Plotorder(source)(i)).NKData.fMin
-                        pmax = Data(Plotorder(source)(i)).NKData.fMax
                         Xscale = Data(Plotorder(source)(i)).NKData.res
                         arr = Data(Plotorder(source)(i)).NKData.k
                         shift = Data(Plotorder(source)(i)).NKData.kShift

@@ -299,12 +299,12 @@ Public Class Plot
     Public Function YW2P(ByVal y As Double) As Integer
         Dim c As Integer
         If Logplot Then
-            Dim dum1 As Double = Math.Log10(ymax)
-            Dim dum2 As Double = Math.Log10(ymin)
+            Dim logYmax As Double = Math.Log10(ymax)
+            Dim logYmin As Double = Math.Log10(ymin)
             y = Math.Log10(y)
             ' Screen y grows downward, so ymin maps to the bottom edge Height - ofstY2 and ymax to
             ' ofstY1. In log mode the map is linear in log10(y), and y must be above 0.
-            c = Height - ofstY2 - CInt((Height - ofstY1 - ofstY2) * (y - dum2) / (dum1 - dum2))
+            c = Height - ofstY2 - CInt((Height - ofstY1 - ofstY2) * (y - logYmin) / (logYmax - logYmin))
         Else
             c = Height - ofstY2 - CInt((Height - ofstY1 - ofstY2) * (y - ymin) / (ymax - ymin))
         End If
@@ -324,11 +324,11 @@ Public Class Plot
     Public Function YP2W(ByVal y As Integer) As Double
         Dim wy As Double
         If Logplot Then
-            Dim dum1 As Double = Math.Log10(ymax)
-            Dim dum2 As Double = Math.Log10(ymin)
+            Dim logYmax As Double = Math.Log10(ymax)
+            Dim logYmin As Double = Math.Log10(ymin)
             ' Inverse of YW2P: the pixel fraction scales the decade span and the result is
             ' multiplied back onto ymin.
-            wy = 10 ^ ((Height - ofstY2 - y) * (dum1 - dum2) / (Height - ofstY1 - ofstY2)) * ymin
+            wy = 10 ^ ((Height - ofstY2 - y) * (logYmax - logYmin) / (Height - ofstY1 - ofstY2)) * ymin
         Else
             wy = (Height - ofstY2 - y) * (ymax - ymin) / (Height - ofstY1 - ofstY2) + ymin
         End If
@@ -410,9 +410,8 @@ Public Class Plot
             Next
         Next
         pen.Width = linewidth
-        Dim range As Double() = Nothing
-        Dim Td As Object = Nothing
-        Dim ts As Double, te As Double, res As Double
+        Dim values As Double() = Nothing
+        Dim ts As Double, res As Double
         Dim shift As Double
         ' Index 0 of each Plotorder entry is not drawn; curves come from index 1 upward, so later
         ' ones are painted over earlier ones.
@@ -421,45 +420,33 @@ Public Class Plot
                 Select Case datasrc
                     Case 0
                         ts = Data(Plotorder(datasrc)(i)).TDData.tMin
-                        te = Data(Plotorder(datasrc)(i)).TDData.tMax
                         res = Data(Plotorder(datasrc)(i)).TDData.res
-                        range = Data(Plotorder(datasrc)(i)).TDData.intensity
-                        Td = Data(Plotorder(datasrc)(i)).TDData
+                        values = Data(Plotorder(datasrc)(i)).TDData.intensity
                         shift = Data(Plotorder(datasrc)(i)).TDData.iShift
                     Case 1
                         ts = Data(Plotorder(datasrc)(i)).FTData.fMin
-                        te = Data(Plotorder(datasrc)(i)).FTData.fMax
                         res = Data(Plotorder(datasrc)(i)).FTData.res
-                        range = Data(Plotorder(datasrc)(i)).FTData.sbs
-                        Td = Data(Plotorder(datasrc)(i)).FTData
+                        values = Data(Plotorder(datasrc)(i)).FTData.sbs
                         shift = Data(Plotorder(datasrc)(i)).FTData.sShift
                     Case 2
                         ts = Data(Plotorder(datasrc)(i)).FTData.fMin
-                        te = Data(Plotorder(datasrc)(i)).FTData.fMax
                         res = Data(Plotorder(datasrc)(i)).FTData.res
-                        range = Data(Plotorder(datasrc)(i)).FTData.phase
-                        Td = Data(Plotorder(datasrc)(i)).FTData
+                        values = Data(Plotorder(datasrc)(i)).FTData.phase
                         shift = Data(Plotorder(datasrc)(i)).FTData.pShift
                     Case 3
                         ts = Data(Plotorder(datasrc)(i)).ABData.fMin
-                        te = Data(Plotorder(datasrc)(i)).ABData.fMax
                         res = Data(Plotorder(datasrc)(i)).ABData.res
-                        range = Data(Plotorder(datasrc)(i)).ABData.abs
-                        Td = Data(Plotorder(datasrc)(i)).ABData
+                        values = Data(Plotorder(datasrc)(i)).ABData.abs
                         shift = Data(Plotorder(datasrc)(i)).ABData.aShift
                     Case 4
                         ts = Data(Plotorder(datasrc)(i)).NKData.fMin
-                        te = Data(Plotorder(datasrc)(i)).NKData.fMax
                         res = Data(Plotorder(datasrc)(i)).NKData.res
-                        range = Data(Plotorder(datasrc)(i)).NKData.n
-                        Td = Data(Plotorder(datasrc)(i)).NKData
+                        values = Data(Plotorder(datasrc)(i)).NKData.n
                         shift = Data(Plotorder(datasrc)(i)).NKData.nShift
                     Case 5
                         ts = Data(Plotorder(datasrc)(i)).NKData.fMin
-                        te = Data(Plotorder(datasrc)(i)).NKData.fMax
                         res = Data(Plotorder(datasrc)(i)).NKData.res
-                        range = Data(Plotorder(datasrc)(i)).NKData.k
-                        Td = Data(Plotorder(datasrc)(i)).NKData
+                        values = Data(Plotorder(datasrc)(i)).NKData.k
                         shift = Data(Plotorder(datasrc)(i)).NKData.kShift
                 End Select
                 pen.Color = LineColor(Data(Plotorder(datasrc)(i)).Color)
@@ -473,16 +460,16 @@ Public Class Plot
                 End If
                 ' Starts one sample before the left edge of the view, or at the first sample.
                 j = Math.Max(Math.Floor((xmin - ts) / res) - 1, 0)
-                Do While j + k <= range.GetUpperBound(0)
+                Do While j + k <= values.GetUpperBound(0)
                     ' Shift is multiplied in log scale, which moves the curve by a fixed distance
                     ' on the log axis, and added in linear scale. A log axis has no place for a
                     ' value at or below 0, so a segment that ends at one is left out.
                     If Logplot Then
-                        If range(j) * shift > 0 And range(j + k) * shift > 0 Then
-                            e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(range(j) * shift), XW2P(ts + (res * (j + k))), YW2P(range(j + k) * shift))
+                        If values(j) * shift > 0 And values(j + k) * shift > 0 Then
+                            e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(values(j) * shift), XW2P(ts + (res * (j + k))), YW2P(values(j + k) * shift))
                         End If
                     Else
-                        e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(range(j) + shift), XW2P(ts + (res * (j + k))), YW2P(range(j + k) + shift))
+                        e.Graphics.DrawLine(pen, XW2P(ts + (res * j)), YW2P(values(j) + shift), XW2P(ts + (res * (j + k))), YW2P(values(j + k) + shift))
                     End If
                     j += k
                 Loop
@@ -492,15 +479,15 @@ Public Class Plot
         If cs Then
             pen.Color = Color.Black
             pen.Width = 1
-            Dim dumx As Integer = XW2P(cx)
-            Dim dumy As Integer = YW2P(cy)
+            Dim cursorPx As Integer = XW2P(cx)
+            Dim cursorPy As Integer = YW2P(cy)
             ' A 31 by 31 square centred on the cursor, with four arms from its edges to 5 pixels
             ' from the centre.
-            e.Graphics.DrawRectangle(pen, dumx - 15, dumy - 15, 31, 31)
-            e.Graphics.DrawLine(pen, dumx - 15, dumy, dumx - 5, dumy)
-            e.Graphics.DrawLine(pen, dumx + 15, dumy, dumx + 5, dumy)
-            e.Graphics.DrawLine(pen, dumx, dumy - 15, dumx, dumy - 5)
-            e.Graphics.DrawLine(pen, dumx, dumy + 15, dumx, dumy + 5)
+            e.Graphics.DrawRectangle(pen, cursorPx - 15, cursorPy - 15, 31, 31)
+            e.Graphics.DrawLine(pen, cursorPx - 15, cursorPy, cursorPx - 5, cursorPy)
+            e.Graphics.DrawLine(pen, cursorPx + 15, cursorPy, cursorPx + 5, cursorPy)
+            e.Graphics.DrawLine(pen, cursorPx, cursorPy - 15, cursorPx, cursorPy - 5)
+            e.Graphics.DrawLine(pen, cursorPx, cursorPy + 15, cursorPx, cursorPy + 5)
         End If
 
         ' Margins are painted white after the curves and cursor because neither is clipped to the
