@@ -8,7 +8,7 @@ Partial Public Class Form1
 
     Private Sub ABS(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAbs.Click, TSButtonAbs.Click
         Dim p, p0, np As Integer
-        Dim iu As Boolean
+        Dim hadResult As Boolean
         TSButtonZoomIn.Checked = False
         TSButtonZoomOut.Checked = False
         TSButtonOffset.Checked = False
@@ -16,16 +16,16 @@ Partial Public Class Form1
         Cursor.Current = Cursors.WaitCursor
         ' A res of 0 means no absorbance exists yet for this data set, so it is appended to the
         ' plot list and tree. Otherwise ChangePlotOrder is used on its existing entry.
-        If Data(CInt(TreeView1.SelectedNode.Tag)).ABData.res = 0 Then
-            iu = False
-        Else : iu = True
+        If Data(TreeView1.SelectedNode.Tag).ABData.res = 0 Then
+            hadResult = False
+        Else : hadResult = True
         End If
 
         If ComboBox2.SelectedIndex = -1 Then
             MsgBox("Set reference")
             Exit Sub
         End If
-        p = CInt(TreeView1.SelectedNode.Tag)
+        p = TreeView1.SelectedNode.Tag
         ' Combo item i maps to Plotorder(1) entry i + 1.
         np = Plotorder(1)(ComboBox2.SelectedIndex + 1)
         ' Points are paired by index, so sample and reference need the same frequency step.
@@ -68,26 +68,26 @@ Partial Public Class Form1
         Next
         absResult.aMax = Amax
         absResult.aMin = Amin
-        absResult.header = "-Absorbance-" + Environment.NewLine + "Reference : " + ComboBox2.SelectedItem.ToString + Environment.NewLine + Environment.NewLine + Data(CInt(TreeView1.SelectedNode.Tag)).FTData.header
+        absResult.header = "-Absorbance-" + Environment.NewLine + "Reference : " + ComboBox2.SelectedItem.ToString + Environment.NewLine + Environment.NewLine + Data(TreeView1.SelectedNode.Tag).FTData.header
         Data(p).ABData = absResult
-        If iu = True Then
-            ChangePlotOrder(3, CInt(TreeView1.SelectedNode.Tag))
+        If hadResult = True Then
+            ChangePlotOrder(3, TreeView1.SelectedNode.Tag)
             TabControl1.SelectedIndex = 3
         Else
             ReDim Preserve Plotorder(3)(Plotorder(3).GetUpperBound(0) + 1)
-            Plotorder(3)(Plotorder(3).GetUpperBound(0)) = CInt(TreeView1.SelectedNode.Tag)
-            TreeView_AddItem(CInt(TreeView1.SelectedNode.Tag), 3)
+            Plotorder(3)(Plotorder(3).GetUpperBound(0)) = TreeView1.SelectedNode.Tag
+            TreeView_AddItem(TreeView1.SelectedNode.Tag, 3)
         End If
-        axisbox(3).Xmin = Data(CInt(TreeView1.SelectedNode.Tag)).ABData.fMin
-        axisbox(3).Xmax = Data(CInt(TreeView1.SelectedNode.Tag)).ABData.fMax
+        axisbox(3).Xmin = Data(TreeView1.SelectedNode.Tag).ABData.fMin
+        axisbox(3).Xmax = Data(TreeView1.SelectedNode.Tag).ABData.fMax
         ' Transmittance gets a fixed -5 to 110 range around 0 to 100 %. Absorbance gets 5 %
         ' padding: aMin 0.2 and aMax 1.2 give 0.15 to 1.25.
         If My.Settings.Abs_Abs = False Then
             axisbox(TabControl1.SelectedIndex).Ymax = 110
             axisbox(TabControl1.SelectedIndex).Ymin = -5
         Else
-            axisbox(3).Ymin = Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMin - (Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMax - Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMin) * 0.05
-            axisbox(3).Ymax = Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMax + (Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMax - Data(CInt(TreeView1.SelectedNode.Tag)).ABData.aMin) * 0.05
+            axisbox(3).Ymin = Data(TreeView1.SelectedNode.Tag).ABData.aMin - (Data(TreeView1.SelectedNode.Tag).ABData.aMax - Data(TreeView1.SelectedNode.Tag).ABData.aMin) * 0.05
+            axisbox(3).Ymax = Data(TreeView1.SelectedNode.Tag).ABData.aMax + (Data(TreeView1.SelectedNode.Tag).ABData.aMax - Data(TreeView1.SelectedNode.Tag).ABData.aMin) * 0.05
         End If
         ' Changing the tab raises SelectedIndexChanged, whose handler enables the buttons and
         ' selects the matching tree node.
@@ -96,24 +96,24 @@ Partial Public Class Form1
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub CakcNK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNK.Click, TSButtonNK.Click
+    Private Sub CalcNK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNK.Click, TSButtonNK.Click
         Dim p, p0, np As Integer
-        Dim iu As Boolean
+        Dim hadResult As Boolean
         TSButtonZoomIn.Checked = False
         TSButtonZoomOut.Checked = False
         TSButtonOffset.Checked = False
         TSButtonRemovePeak.Checked = False
         Cursor.Current = Cursors.WaitCursor
-        If Data(CInt(TreeView1.SelectedNode.Tag)).NKData.res = 0 Then
-            iu = False
-        Else : iu = True
+        If Data(TreeView1.SelectedNode.Tag).NKData.res = 0 Then
+            hadResult = False
+        Else : hadResult = True
         End If
 
         If ComboBox4.SelectedIndex = -1 Then
             MsgBox("Set reference")
             Exit Sub
         End If
-        p = CInt(TreeView1.SelectedNode.Tag)
+        p = TreeView1.SelectedNode.Tag
         np = Plotorder(1)(ComboBox4.SelectedIndex + 1)
         ' Points are paired by index, so both spectra need the same frequency step. This check is
         ' stricter than the 0.0001 used for absorbance.
@@ -186,27 +186,27 @@ Partial Public Class Form1
                      "Initial k : " + TextBox2.Text + " mm" + Environment.NewLine + _
                      "Thickness : " + TextBox3.Text + " mm" + Environment.NewLine + _
                      "Reflection : " + NumericUpDown5.Value.ToString + Environment.NewLine + Environment.NewLine + _
-                     Data(CInt(TreeView1.SelectedNode.Tag)).FTData.header
+                     Data(TreeView1.SelectedNode.Tag).FTData.header
 
         Data(p).NKData = nkResult
         Dim a As Integer
-        If iu = True Then
-            ChangePlotOrder(4, CInt(TreeView1.SelectedNode.Tag))
-            ChangePlotOrder(5, CInt(TreeView1.SelectedNode.Tag))
+        If hadResult = True Then
+            ChangePlotOrder(4, TreeView1.SelectedNode.Tag)
+            ChangePlotOrder(5, TreeView1.SelectedNode.Tag)
             TabControl1.SelectedIndex = 4
         Else
             ' Plotorder(4) and Plotorder(5) grow together so n and k keep the same plot order. One
             ' tree item is added for both.
             ReDim Preserve Plotorder(4)(Plotorder(4).GetUpperBound(0) + 1)
             ReDim Preserve Plotorder(5)(Plotorder(5).GetUpperBound(0) + 1)
-            Plotorder(4)(Plotorder(4).GetUpperBound(0)) = CInt(TreeView1.SelectedNode.Tag)
-            Plotorder(5)(Plotorder(5).GetUpperBound(0)) = CInt(TreeView1.SelectedNode.Tag)
-            TreeView_AddItem(CInt(TreeView1.SelectedNode.Tag), 4)
+            Plotorder(4)(Plotorder(4).GetUpperBound(0)) = TreeView1.SelectedNode.Tag
+            Plotorder(5)(Plotorder(5).GetUpperBound(0)) = TreeView1.SelectedNode.Tag
+            TreeView_AddItem(TreeView1.SelectedNode.Tag, 4)
         End If
-        axisbox(5).Xmin = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.fMin
-        axisbox(5).Xmax = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.fMax
-        axisbox(5).Ymin = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMin - (Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMax - Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMin) * 0.05
-        axisbox(5).Ymax = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMax + (Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMax - Data(CInt(TreeView1.SelectedNode.Tag)).NKData.kMin) * 0.05
+        axisbox(5).Xmin = Data(TreeView1.SelectedNode.Tag).NKData.fMin
+        axisbox(5).Xmax = Data(TreeView1.SelectedNode.Tag).NKData.fMax
+        axisbox(5).Ymin = Data(TreeView1.SelectedNode.Tag).NKData.kMin - (Data(TreeView1.SelectedNode.Tag).NKData.kMax - Data(TreeView1.SelectedNode.Tag).NKData.kMin) * 0.05
+        axisbox(5).Ymax = Data(TreeView1.SelectedNode.Tag).NKData.kMax + (Data(TreeView1.SelectedNode.Tag).NKData.kMax - Data(TreeView1.SelectedNode.Tag).NKData.kMin) * 0.05
         graph(5).WXmin = axisbox(5).Xmin
         graph(5).WXmax = axisbox(5).Xmax
         graph(5).WYmin = axisbox(5).Ymin
@@ -219,10 +219,10 @@ Partial Public Class Form1
         AXLog(5, 1)(AXLog(5, 1).GetUpperBound(0)) = axisbox(5).Xmax
         AXLog(5, 2)(AXLog(5, 0).GetUpperBound(0)) = axisbox(5).Ymin
         AXLog(5, 3)(AXLog(5, 1).GetUpperBound(0)) = axisbox(5).Ymax
-        axisbox(4).Xmin = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.fMin
-        axisbox(4).Xmax = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.fMax
-        axisbox(4).Ymin = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMin - (Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMax - Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMin) * 0.05
-        axisbox(4).Ymax = Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMax + (Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMax - Data(CInt(TreeView1.SelectedNode.Tag)).NKData.nMin) * 0.05
+        axisbox(4).Xmin = Data(TreeView1.SelectedNode.Tag).NKData.fMin
+        axisbox(4).Xmax = Data(TreeView1.SelectedNode.Tag).NKData.fMax
+        axisbox(4).Ymin = Data(TreeView1.SelectedNode.Tag).NKData.nMin - (Data(TreeView1.SelectedNode.Tag).NKData.nMax - Data(TreeView1.SelectedNode.Tag).NKData.nMin) * 0.05
+        axisbox(4).Ymax = Data(TreeView1.SelectedNode.Tag).NKData.nMax + (Data(TreeView1.SelectedNode.Tag).NKData.nMax - Data(TreeView1.SelectedNode.Tag).NKData.nMin) * 0.05
         axisboxChange()
         Cursor.Current = Cursors.Default
     End Sub
@@ -272,7 +272,6 @@ Partial Public Class Form1
         Dim p As Single
         Dim r() As Double
         Dim cpr, cpi As Double
-        Dim w() As Double
         Dim coefR, coefI, crr, cri, cer, cei, cmr(), cmi() As Double
         ReDim cmr(l), cmi(l), r(1)
         '----------------------------Definition of complex refractive index
@@ -300,55 +299,38 @@ Partial Public Class Form1
         End If
         r(0) = CAbs(CMulR(coefR, coefI, cpr, cpi), CMulI(coefR, coefI, cpr, cpi))     '|r|
         r(1) = CArg(CMulR(coefR, coefI, cpr, cpi), CMulI(coefR, coefI, cpr, cpi))     'arg
-        w = r
-        Return w
+        Return r
     End Function
 #Region "ComplexCalc"
     Private Function CMulR(ByVal a As Double, ByVal b As Double, ByVal c As Double, ByVal d As Double) As Double
-        Dim p As Double
-        p = a * c - b * d
-        Return p
+        Return a * c - b * d
     End Function
     Private Function CMulI(ByVal a As Double, ByVal b As Double, ByVal c As Double, ByVal d As Double) As Double
-        Dim p As Double
-        p = b * c + a * d
-        Return p
+        Return b * c + a * d
     End Function
-    Private Function CDivR(ByVal a As Object, ByVal b As Double, ByVal c As Double, ByVal d As Double) As Double
-        Dim ret As Double
-        ret = (a * c + b * d) / (c ^ 2 + d ^ 2)
-        Return ret
+    Private Function CDivR(ByVal a As Double, ByVal b As Double, ByVal c As Double, ByVal d As Double) As Double
+        Return (a * c + b * d) / (c ^ 2 + d ^ 2)
     End Function
     Private Function CDivI(ByVal a As Double, ByVal b As Double, ByVal c As Double, ByVal d As Double) As Double
-        Dim ret As Double
-        ret = (b * c - a * d) / (c ^ 2 + d ^ 2)
-        Return ret
+        Return (b * c - a * d) / (c ^ 2 + d ^ 2)
     End Function
     Private Function CSqaR(ByVal a As Double, ByVal b As Double) As Double
-        Dim ret As Double
-        ret = a ^ 2 - b ^ 2
-        Return ret
+        Return a ^ 2 - b ^ 2
     End Function
     Private Function CSqaI(ByVal a As Double, ByVal b As Double) As Double
-        Dim ret As Double
-        ret = 2 * a * b
-        Return ret
+        Return 2 * a * b
     End Function
     Private Function CAbs(ByVal a As Double, ByVal b As Double) As Double
-        Dim ret As Double
-        ret = Math.Sqrt(a ^ 2 + b ^ 2)
-        Return ret
+        Return Math.Sqrt(a ^ 2 + b ^ 2)
     End Function
     Private Function CArg(ByVal a As Double, ByVal b As Double) As Double
-        Dim ret As Double
         ' For a = 0 the sign of b alone picks ±π/2, so 0 + 0i gives π/2 where Atan2 gives 0.
         If a = 0 And b >= 0 Then
             Return PI / 2
         ElseIf a = 0 And b < 0 Then
             Return -PI / 2
         Else
-            ret = Math.Atan2(b, a)
-            Return ret
+            Return Math.Atan2(b, a)
         End If
     End Function
 #End Region
