@@ -2,23 +2,23 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-#Region "Subs used in plotting the data"
+#Region "Fourier Transform"
     Private Sub FT(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFT.Click, TSButtonFT.Click
         TSButtonZoomIn.Checked = False
         TSButtonZoomOut.Checked = False
         TSButtonOffset.Checked = False
         TSButtonRemovePeak.Checked = False
         Cursor.Current = Cursors.WaitCursor
-        Dim Range As Double
+        Dim binWidth As Double
         Dim FTsize As Integer
-        Dim res As Boolean
+        Dim hadSpectrum As Boolean
         Dim domain, points As Integer
         ' A zero resolution marks a data set with no spectrum yet. Only then is it appended to the
         ' plot order and the tree, so a repeated transform is not listed twice.
         If Data(TreeView1.SelectedNode.Tag).FTData.res = Nothing Then
-            res = False
+            hadSpectrum = False
         Else
-            res = True
+            hadSpectrum = True
         End If
         ' CheckBox1 takes the whole record. Otherwise CheckBox3 takes the span shown in graph0,
         ' and without it the span comes from the two numeric boxes. Each bound is clipped to
@@ -67,21 +67,21 @@ Partial Public Class Form1
         ' zero-filling step. For example, points 1000 gives 2^10 = 1024, and step 1 gives 2048.
         FTsize = Math.Ceiling(Math.Log(points + 1) / Math.Log(2)) + ComboBox1.SelectedIndex
         ' Same bin spacing as the transform uses, so the limits below land on bins.
-        Range = 1 / (Data(TreeView1.SelectedNode.Tag).TDData.res * CInt(Math.Pow(2, FTsize)))
+        binWidth = 1 / (Data(TreeView1.SelectedNode.Tag).TDData.res * CInt(Math.Pow(2, FTsize)))
         If CheckBox2.Checked = True Then
             Data(TreeView1.SelectedNode.Tag).FTData = FourierTransform(Data(TreeView1.SelectedNode.Tag).TDData, _
                                                                            domain, points, 0, 0, FTsize)
             Data(TreeView1.SelectedNode.Tag).FTData.fMin = 0
-            ' Nyquist frequency snapped to a bin. 1/(res*Range*2) equals half the transform size.
-            Data(TreeView1.SelectedNode.Tag).FTData.fMax = CInt(1 / (Data(TreeView1.SelectedNode.Tag).TDData.res * Range * 2)) * Range
+            ' Nyquist frequency snapped to a bin. 1/(res*binWidth*2) equals half the transform size.
+            Data(TreeView1.SelectedNode.Tag).FTData.fMax = CInt(1 / (Data(TreeView1.SelectedNode.Tag).TDData.res * binWidth * 2)) * binWidth
 
         Else
             Data(TreeView1.SelectedNode.Tag).FTData = FourierTransform(Data(TreeView1.SelectedNode.Tag).TDData, _
                                                                             domain, points, NumericUpDown2.Value, NumericUpDown3.Value, FTsize)
             ' Limits are rounded to whole bins, as the transform rounds them when picking imin and
             ' imax.
-            Data(TreeView1.SelectedNode.Tag).FTData.fMin = CInt(NumericUpDown2.Value / Range) * Range
-            Data(TreeView1.SelectedNode.Tag).FTData.fMax = CInt(NumericUpDown3.Value / Range) * Range
+            Data(TreeView1.SelectedNode.Tag).FTData.fMin = CInt(NumericUpDown2.Value / binWidth) * binWidth
+            Data(TreeView1.SelectedNode.Tag).FTData.fMax = CInt(NumericUpDown3.Value / binWidth) * binWidth
 
         End If
         ' A new spectrum starts with no scale or phase shift applied.
@@ -100,7 +100,7 @@ Partial Public Class Form1
                       Data(TreeView1.SelectedNode.Tag).TDData.header
         End With
 
-        If res = True Then
+        If hadSpectrum = True Then
             Call ChangePlotOrder(1, TreeView1.SelectedNode.Tag)
             Call ChangePlotOrder(2, TreeView1.SelectedNode.Tag)
         Else
@@ -165,7 +165,7 @@ Partial Public Class Form1
         ' Real and imaginary parts are interleaved, so the array holds two doubles per complex
         ' point.
         Dim fdata(points * 2 - 1) As Double
-        Dim phase(points - 1, 1) As Double
+        Dim bins(points - 1, 1) As Double
         For i = start To start + range
             ' Each window uses cos(pi*n/range), so n = 0..range sweeps half a period and starts at
             ' full weight. Case 6 falls from 1 to 0 and case 5 from 1 to 0.08. Any index outside
@@ -195,13 +195,12 @@ Partial Public Class Form1
         Next
 
         ' Bin spacing. For example, res 0.05 and 2048 points give about 0.00977 per bin.
-        Dim Freqrange As Double = (1 / (tddata.res * points))
-        Dim t1 As Double = tddata.res
+        Dim binWidth As Double = (1 / (tddata.res * points))
 
         ' Nothing compares as 0 for a Double, so a high limit of zero means the Nyquist frequency
         ' 1/(2*res), for example 10 when res is 0.05.
         If highlimit = Nothing Then
-            highlimit = 1 / (t1 * 2)
+            highlimit = 1 / (tddata.res * 2)
         End If
 
         Four1(fdata, 1)
@@ -209,7 +208,7 @@ Partial Public Class Form1
         Dim c As Integer = 0
         For i = 0 To points - 1
             ' Power in bin i, scaled by 2/points^2.
-            phase(i, 0) = ((Math.Pow((CAbs(fdata(2 * i), fdata(2 * i + 1))), 2) * 2) / (Math.Pow(points, 2)))
+            bins(i, 0) = ((Math.Pow((CAbs(fdata(2 * i), fdata(2 * i + 1))), 2) * 2) / (Math.Pow(points, 2)))
             If i > 0 Then
                 ' The counter changes whenever neighbouring bins cross the negative real axis,
                 ' from the upper-left to the lower-left quadrant or back. Each crossing shifts all
@@ -224,24 +223,24 @@ Partial Public Class Form1
             ' The unit is fixed when the spectrum is computed. PhaseUP and PhaseDown read the
             ' setting again, so changing it in between mixes units.
             If My.Settings.FT_rad = True Then
-                phase(i, 1) = CArg(fdata(2 * i), fdata(2 * i + 1)) + c * 2 * Math.PI
+                bins(i, 1) = CArg(fdata(2 * i), fdata(2 * i + 1)) + c * 2 * Math.PI
             Else
-                phase(i, 1) = CArg(fdata(2 * i), fdata(2 * i + 1)) * 180 / Math.PI + c * 360
+                bins(i, 1) = CArg(fdata(2 * i), fdata(2 * i + 1)) * 180 / Math.PI + c * 360
             End If
         Next
 
         ' Integer conversion rounds to the nearest bin. imax must stay at or below points-1. With
         ' the Nyquist default it is exactly points/2.
-        Dim imin As Integer = lowlimit / Freqrange
-        Dim imax As Integer = highlimit / Freqrange
+        Dim imin As Integer = lowlimit / binWidth
+        Dim imax As Integer = highlimit / binWidth
         Dim sbsMax, sbsMin, phaseMax, phaseMin As Double
         Dim ftResult As New FT
         ReDim ftResult.sbs(imax - imin)
         ReDim ftResult.phase(imax - imin)
-        ftResult.res = Freqrange
+        ftResult.res = binWidth
         For j = imin To imax
-            ftResult.sbs(j - imin) = phase(j, 0)
-            ftResult.phase(j - imin) = phase(j, 1)
+            ftResult.sbs(j - imin) = bins(j, 0)
+            ftResult.phase(j - imin) = bins(j, 1)
             ' The first kept bin seeds the extremes, so the ElseIf chains never compare against an
             ' unset value.
             If j = imin Then
@@ -269,7 +268,7 @@ Partial Public Class Form1
             .sMin = sbsMin
             .pMin = phaseMin
             .header = tddata.header
-            .res = Freqrange
+            .res = binWidth
         End With
         Return ftResult
 
