@@ -1,8 +1,4 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
-Imports System.Security.Permissions
-Imports System.Runtime.InteropServices
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -132,37 +128,37 @@ Partial Public Class Form1
                     infobox(0).res = Data(selectnode.Tag).TDData.res
                     ' The point count is the array's upper bound plus one. Example: an intensity
                     ' array with bounds 0 to 1023 gives 1024 points.
-                    infobox(0).pts = Data(CType(selectnode.Tag, Integer)).TDData.intensity.GetUpperBound(0) + 1
+                    infobox(0).pts = Data(selectnode.Tag).TDData.intensity.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 0
 
                 Case "Single Beam"
                     infobox(1).NodeName = selectnode.Parent.Text
                     infobox(1).res = Data(selectnode.Tag).FTData.res
-                    infobox(1).pts = Data(CType(selectnode.Tag, Integer)).FTData.sbs.GetUpperBound(0) + 1
+                    infobox(1).pts = Data(selectnode.Tag).FTData.sbs.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 1
 
                 Case "Phase"
                     infobox(2).NodeName = selectnode.Parent.Text
                     infobox(2).res = Data(selectnode.Tag).FTData.res
-                    infobox(2).pts = Data(CType(selectnode.Tag, Integer)).FTData.phase.GetUpperBound(0) + 1
+                    infobox(2).pts = Data(selectnode.Tag).FTData.phase.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 2
 
                 Case "Absorbance"
                     infobox(3).NodeName = selectnode.Parent.Text
                     infobox(3).res = Data(selectnode.Tag).ABData.res
-                    infobox(3).pts = Data(CType(selectnode.Tag, Integer)).ABData.abs.GetUpperBound(0) + 1
+                    infobox(3).pts = Data(selectnode.Tag).ABData.abs.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 3
 
                 Case "n"
                     infobox(4).NodeName = selectnode.Parent.Text
                     infobox(4).res = Data(selectnode.Tag).NKData.res
-                    infobox(4).pts = Data(CType(selectnode.Tag, Integer)).NKData.n.GetUpperBound(0) + 1
+                    infobox(4).pts = Data(selectnode.Tag).NKData.n.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 4
 
                 Case "k"
                     infobox(5).NodeName = selectnode.Parent.Text
                     infobox(5).res = Data(selectnode.Tag).NKData.res
-                    infobox(5).pts = Data(CType(selectnode.Tag, Integer)).NKData.n.GetUpperBound(0) + 1
+                    infobox(5).pts = Data(selectnode.Tag).NKData.n.GetUpperBound(0) + 1
                     Me.TabControl1.SelectedIndex = 5
 
             End Select
@@ -240,12 +236,12 @@ Partial Public Class Form1
                 Next plist
 
                 ComboBox2.Items.Clear()
-                ComboBox2.Items.AddRange(CType(ps, Object()))
+                ComboBox2.Items.AddRange(ps)
                 ComboBox4.Items.Clear()
-                ComboBox4.Items.AddRange(CType(ps, Object()))
+                ComboBox4.Items.AddRange(ps)
 
             Case 2
-                Dim nd As New TreeNode
+                Dim nd As TreeNode
 
                 ' Adding the curve nodes a second time is skipped if the measurement already shows
                 ' Single Beam. The same check guards cases 3 and 4.
@@ -278,12 +274,12 @@ Partial Public Class Form1
                 Next plist
 
                 ComboBox2.Items.Clear()
-                ComboBox2.Items.AddRange(CType(ft, Object()))
+                ComboBox2.Items.AddRange(ft)
                 ComboBox4.Items.Clear()
-                ComboBox4.Items.AddRange(CType(ft, Object()))
+                ComboBox4.Items.AddRange(ft)
 
             Case 3
-                Dim nd As New TreeNode
+                Dim nd As TreeNode
 
                 For Each nd In TreeView1.Nodes(Data(datano).NodeNo).Nodes
                     If nd.Text = "Absorbance" Then
@@ -299,7 +295,7 @@ Partial Public Class Form1
                 TreeView1.SelectedNode = node3
 
             Case 4
-                Dim nd As New TreeNode
+                Dim nd As TreeNode
 
                 For Each nd In TreeView1.Nodes(Data(datano).NodeNo).Nodes
                     If nd.Text = "n" Then
@@ -328,8 +324,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TreeView1_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
-        Dim snode As New TreeNode
-        snode = TreeView1.SelectedNode
+        Dim snode As TreeNode = TreeView1.SelectedNode
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -403,9 +398,9 @@ Partial Public Class Form1
         Next plist
 
         ComboBox2.Items.Clear()
-        ComboBox2.Items.AddRange(CType(ratio, Object()))
+        ComboBox2.Items.AddRange(ratio)
         ComboBox4.Items.Clear()
-        ComboBox4.Items.AddRange(CType(ratio, Object()))
+        ComboBox4.Items.AddRange(ratio)
 
         infobox(TabControl1.SelectedIndex).NodeName = e.Label
 
@@ -420,7 +415,7 @@ Partial Public Class Form1
         follow = If(follow.NextNode, follow.PrevNode)
 
         ' Every node's Tag holds the Data index of its measurement, including child nodes.
-        Dim datano As Integer = CType(snode.Tag, Integer)
+        Dim datano As Integer = snode.Tag
         Dim i, nodeno As Integer
 
         '親を選択
@@ -437,7 +432,7 @@ Partial Public Class Form1
                 Data(i).NodeNo -= 1
             Next
 
-            RemovePlotOrder(-1, CType(snode.Tag, Integer))
+            RemovePlotOrder(-1, snode.Tag)
             TreeView1.Nodes.Remove(snode)
         ElseIf snode.Parent.Nodes.Count = 1 Then
             Call ClearTDData(datano)
@@ -449,7 +444,7 @@ Partial Public Class Form1
                 Data(i).NodeNo -= 1
             Next
 
-            RemovePlotOrder(-1, CType(snode.Tag, Integer))
+            RemovePlotOrder(-1, snode.Tag)
             TreeView1.Nodes.Remove(snode.Parent)
         Else
             Select Case snode.Text
@@ -470,7 +465,7 @@ Partial Public Class Form1
                             Data(i).NodeNo -= 1
                         Next
 
-                        RemovePlotOrder(-1, CType(snode.Tag, Integer))
+                        RemovePlotOrder(-1, snode.Tag)
                         TreeView1.Nodes.Remove(snode.Parent)
                     Else
                         RemovePlotOrder(2, datano)
@@ -492,7 +487,7 @@ Partial Public Class Form1
                             Data(i).NodeNo -= 1
                         Next
 
-                        RemovePlotOrder(-1, CType(snode.Tag, Integer))
+                        RemovePlotOrder(-1, snode.Tag)
                         TreeView1.Nodes.Remove(snode.Parent)
 
                     Else
@@ -519,7 +514,7 @@ Partial Public Class Form1
                             Data(i).NodeNo -= 1
                         Next
 
-                        RemovePlotOrder(-1, CType(snode.Tag, Integer))
+                        RemovePlotOrder(-1, snode.Tag)
                         TreeView1.Nodes.Remove(snode.Parent)
                     Else
                         RemovePlotOrder(5, datano)
@@ -538,7 +533,7 @@ Partial Public Class Form1
                             Data(i).NodeNo -= 1
                         Next
 
-                        RemovePlotOrder(-1, CType(snode.Tag, Integer))
+                        RemovePlotOrder(-1, snode.Tag)
                         TreeView1.Nodes.Remove(snode.Parent)
                     Else
                         RemovePlotOrder(4, datano)
@@ -562,9 +557,9 @@ Partial Public Class Form1
             ps(nodeno) = TreeView1.Nodes.Item(Data(Plotorder(1)(nodeno + 1)).NodeNo).Text
         Next nodeno
         ComboBox2.Items.Clear()
-        ComboBox2.Items.AddRange(CType(ps, Object()))
+        ComboBox2.Items.AddRange(ps)
         ComboBox4.Items.Clear()
-        ComboBox4.Items.AddRange(CType(ps, Object()))
+        ComboBox4.Items.AddRange(ps)
 
         graph(TabControl1.SelectedIndex).Refresh()
         ' The tab change handler is called directly so the visible tab reflects the removal.
