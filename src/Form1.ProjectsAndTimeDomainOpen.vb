@@ -4,9 +4,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "declare class level variables"
-#End Region
-
     Private Sub MakeDataIcon()
         For i As Integer = 0 To 7
             Dim icon As Bitmap, g As Graphics, myPen As Pen
@@ -84,7 +81,7 @@ Partial Public Class Form1
 
     Private Sub LoadProject(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonOPJ.Click, ToolStripMenuOpenProject.Click
 
-        Dim BoolbtnTDD As Boolean = False
+        Dim openIt As Boolean = False
         If Data.GetUpperBound(0) > 0 Then
             Dialog4.StartPosition = FormStartPosition.Manual
             Dialog4.Left = Me.Left + (Me.Width - Dialog4.Width) \ 2
@@ -94,13 +91,13 @@ Partial Public Class Form1
             Dialog4.Dialog = "Reset data and Open Project ?"
             Dialog4.ShowDialog()
             If Dialog4.DialogResult = DialogResult.OK Then
-                BoolbtnTDD = True
+                openIt = True
             End If
         Else
-            BoolbtnTDD = True
+            openIt = True
         End If
 
-        If BoolbtnTDD = True Then
+        If openIt = True Then
 
             Cursor.Current = Cursors.WaitCursor
             Dim path As String
@@ -200,31 +197,31 @@ Partial Public Class Form1
 
                 End If
                 If Data(intFiles).FTData.res > 0 Then
-                    Dim abNode As New TreeNode("Single Beam", 9, 9)
+                    Dim sbNode As New TreeNode("Single Beam", 9, 9)
                     Dim phNode As New TreeNode("Phase", 10, 10)
-                    abNode.Tag = intFiles
+                    sbNode.Tag = intFiles
                     phNode.Tag = intFiles
-                    abNode.ContextMenuStrip = ContextMenuStrip1
+                    sbNode.ContextMenuStrip = ContextMenuStrip1
                     phNode.ContextMenuStrip = ContextMenuStrip1
-                    oNode.Nodes.Add(abNode)
+                    oNode.Nodes.Add(sbNode)
                     oNode.Nodes.Add(phNode)
 
                 End If
                 If Data(intFiles).ABData.res > 0 Then
-                    Dim OpNode As New TreeNode("Absorbance", 11, 11)
-                    OpNode.Tag = intFiles
-                    OpNode.ContextMenuStrip = ContextMenuStrip1
-                    oNode.Nodes.Add(OpNode)
+                    Dim abNode As New TreeNode("Absorbance", 11, 11)
+                    abNode.Tag = intFiles
+                    abNode.ContextMenuStrip = ContextMenuStrip1
+                    oNode.Nodes.Add(abNode)
                 End If
                 If Data(intFiles).NKData.res > 0 Then
-                    Dim noNode As New TreeNode("n", 12, 12)
-                    Dim koNode As New TreeNode("k", 13, 13)
-                    noNode.Tag = intFiles
-                    koNode.Tag = intFiles
-                    noNode.ContextMenuStrip = ContextMenuStrip1
-                    koNode.ContextMenuStrip = ContextMenuStrip1
-                    oNode.Nodes.Add(noNode)
-                    oNode.Nodes.Add(koNode)
+                    Dim nNode As New TreeNode("n", 12, 12)
+                    Dim kNode As New TreeNode("k", 13, 13)
+                    nNode.Tag = intFiles
+                    kNode.Tag = intFiles
+                    nNode.ContextMenuStrip = ContextMenuStrip1
+                    kNode.ContextMenuStrip = ContextMenuStrip1
+                    oNode.Nodes.Add(nNode)
+                    oNode.Nodes.Add(kNode)
                 End If
                 oNode.Expand()
             End If
@@ -406,7 +403,7 @@ Partial Public Class Form1
 
 
 
-                            For i As Integer = 0 To +Filelist.GetUpperBound(0)
+                            For i As Integer = 0 To Filelist.GetUpperBound(0)
                                 .ProgressMsg = "File No. =" & (i + 1).ToString & "/" & (Filelist.GetUpperBound(0) + 1).ToString
                                 Application.DoEvents()
 
@@ -478,9 +475,8 @@ Partial Public Class Form1
 
     Private Function OpenAvgTDD(ByVal Filelist() As String) As Boolean
 
-        Dim pos As Integer, fname As String, ErrorFlag As Boolean = False
-        Dim p0 As Single, dummybase As Single = 0
-        Dim dummyBvalue As Double = 0
+        Dim pos As Integer, fname As String
+        Dim p0 As Single
         Dim TDD, TDD_Avg As New TDD
         Dim BoolNoError As Boolean = False
         Dim SNo As Integer
