@@ -159,7 +159,7 @@ Private Sub OFTButton_Click(ByVal sender As System.Object, ByVal e As System.Eve
 End Sub
 
 Private Sub OpenFT(ByVal Filelist() As String)
-    Dim red As Single
+    Dim i As Integer
     Dim newaxis As Boolean = False
 
     Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
@@ -168,17 +168,16 @@ Private Sub OpenFT(ByVal Filelist() As String)
     ProgressBar1.Maximum = Filelist.GetUpperBound(0)
     ProgressBar1.Step = 1
 
-    ' red is a Single used as an array index, so it is converted implicitly on each use.
-    For red = 0 To Filelist.GetUpperBound(0)
-        ProgressBar1.Value = red
-        StatusLabel1.Text = "Opening " + Filelist(red)
+    For i = 0 To Filelist.GetUpperBound(0)
+        ProgressBar1.Value = i
+        StatusLabel1.Text = "Opening " + Filelist(i)
         Dim newdata As FT
 
-        newdata = FTFileLoad(Filelist(red))
+        newdata = FTFileLoad(Filelist(i))
         If newdata.header = "!Error!" Then
         Else
             ReDim Preserve Data(Data.GetUpperBound(0) + 1)
-            Data(Data.GetUpperBound(0)).fpath = Filelist(red)
+            Data(Data.GetUpperBound(0)).fpath = Filelist(i)
             Data(Data.GetUpperBound(0)).FTData = newdata
             ' Colours cycle through 8 entries, starting at index 1. Example: index 1 gives 0 and
             ' index 9 gives 0 again.
@@ -192,7 +191,7 @@ Private Sub OpenFT(ByVal Filelist() As String)
             TreeView_AddItem(Data.GetUpperBound(0), 1)
             newaxis = True
         End If
-    Next red
+    Next i
     ProgressBar1.Value = 0
     StatusLabel1.Text = ""
     ' Axes are reset only if at least one file loaded. They take the range of the last file that
@@ -208,8 +207,8 @@ Private Sub OpenFT(ByVal Filelist() As String)
         axisbox(2).Ymax = Data(Data.GetUpperBound(0)).FTData.pMax
 
         ' Appends one entry to each of the four axis logs for view 2 (Xmin, Xmax, Ymin, Ymax).
-        For red = 0 To 3
-            ReDim Preserve AXLog(2, red)(AXLog(2, red).GetUpperBound(0) + 1)
+        For i = 0 To 3
+            ReDim Preserve AXLog(2, i)(AXLog(2, i).GetUpperBound(0) + 1)
         Next
 
         AXLog(2, 0)(AXLog(2, 0).GetUpperBound(0)) = axisbox(2).Xmin
@@ -426,7 +425,7 @@ Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.Ev
 End Sub
 Private Sub TDFileSave(ByVal filename As String, ByVal datano As Integer)
     Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-    Dim red As Integer
+    Dim i As Integer
 
 
     Try
@@ -444,10 +443,10 @@ Private Sub TDFileSave(ByVal filename As String, ByVal datano As Integer)
             End If
 
             ' Numbers take a decimal point in every locale, as the comma parts the columns.
-            For red = 0 To Data(datano).TDData.intensity.GetUpperBound(0)
-                writer.Write((Data(datano).TDData.tMin + Data(datano).TDData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
+            For i = 0 To Data(datano).TDData.intensity.GetUpperBound(0)
+                writer.Write((Data(datano).TDData.tMin + Data(datano).TDData.res * i).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).TDData.intensity(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
+                    & (Data(datano).TDData.intensity(i)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using
@@ -459,7 +458,7 @@ End Sub
 
 Private Sub FTFileSave(ByVal filename As String, ByVal datano As Integer)
     Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-    Dim red As Integer
+    Dim i As Integer
 
     Try
         Dim writer As New IO.StreamWriter(filename, False, enc)
@@ -473,12 +472,12 @@ Private Sub FTFileSave(ByVal filename As String, ByVal datano As Integer)
                 s.Close()
             End If
 
-            For red = 0 To Data(datano).FTData.sbs.GetUpperBound(0)
-                writer.Write((Data(datano).FTData.fMin + Data(datano).FTData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
+            For i = 0 To Data(datano).FTData.sbs.GetUpperBound(0)
+                writer.Write((Data(datano).FTData.fMin + Data(datano).FTData.res * i).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).FTData.sbs(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
+                    & (Data(datano).FTData.sbs(i)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).FTData.phase(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
+                    & (Data(datano).FTData.phase(i)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using
@@ -491,7 +490,7 @@ End Sub
 
 Private Sub ABFileSave(ByVal filename As String, ByVal datano As Integer)
     Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-    Dim red As Integer
+    Dim i As Integer
 
     Try
         Dim writer As New IO.StreamWriter(filename, False, enc)
@@ -505,10 +504,10 @@ Private Sub ABFileSave(ByVal filename As String, ByVal datano As Integer)
                 s.Close()
             End If
 
-            For red = 0 To Data(datano).ABData.abs.GetUpperBound(0)
-                writer.Write((Data(datano).ABData.fMin + Data(datano).ABData.res * red).ToString(Globalization.CultureInfo.InvariantCulture) _
+            For i = 0 To Data(datano).ABData.abs.GetUpperBound(0)
+                writer.Write((Data(datano).ABData.fMin + Data(datano).ABData.res * i).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & "," _
-                    & (Data(datano).ABData.abs(red)).ToString(Globalization.CultureInfo.InvariantCulture) _
+                    & (Data(datano).ABData.abs(i)).ToString(Globalization.CultureInfo.InvariantCulture) _
                     & System.Environment.NewLine)
             Next
         End Using
