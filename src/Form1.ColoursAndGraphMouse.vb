@@ -115,7 +115,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub GMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles graph0.MouseMove, graph1.MouseMove, graph2.MouseMove, graph3.MouseMove, graph4.MouseMove, graph5.MouseMove
-        Dim graph As System.Drawing.Graphics
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' For a Point, Nothing is (0,0), so a press at the control's top-left corner counts as
             ' no drag start. An unchanged position is skipped because it would redraw the same
@@ -124,8 +123,6 @@ Partial Public Class Form1
             If TSButtonZoomIn.Checked Or TSButtonZoomOut.Checked Or TSButtonRemovePeak.Checked Then
                 Dim r, q As Point
                 Dim rectSize As New Rectangle
-                graph = sender.CreateGraphics
-
                 ' DrawReversibleFrame works in screen coordinates, so both corners are converted
                 ' from control coordinates.
                 r = sender.PointToScreen(mouseStart)
@@ -145,8 +142,6 @@ Partial Public Class Form1
                 rectSize.Height = q.Y - r.Y
                 ControlPaint.DrawReversibleFrame(rectSize, Color.White, FrameStyle.Dashed)
                 lastMouse = e.Location
-
-                graph.Dispose()
             Else
                 If TSButtonOffset.Checked Then
                     Dim y1, y2 As Double

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -11,8 +10,8 @@ Partial Public Class Form1
         Dim starty As Double = sender.YP2W(mouseStart.Y)
         Dim currentx As Double = sender.XP2W(e.Location.X)
         Dim currenty As Double = sender.YP2W(e.Location.Y)
-        Dim halfn As Integer, cenx As Double, ceny As Double
-        Dim clx As Double, cly As Double, dx As Double, dy As Double
+        Dim cenx As Double, ceny As Double
+        Dim spanY As Double, newSpanY As Double, spanX As Double, newSpanX As Double
         If TSButtonZoomIn.Checked = True Then
             ' A drag with zero width or height counts as a click: the view stays and the drag
             ' start is cleared.
@@ -28,29 +27,29 @@ Partial Public Class Form1
             End If
         ElseIf TSButtonZoomOut.Checked = True Then
             If startx <> currentx And starty <> currenty Then
-                dx = sender.WXmax() - sender.WXmin()
+                spanX = sender.WXmax() - sender.WXmin()
                 ' The new width is the visible width times visible width over box width. Example:
                 ' a view 10 wide and a box 2 wide give a view 50 wide, centred on the box, so a
                 ' smaller box zooms out further.
-                dy = dx / Math.Abs(startx - currentx) * dx
+                newSpanX = spanX / Math.Abs(startx - currentx) * spanX
                 cenx = (startx + currentx) / 2
-                axisbox(TabControl1.SelectedIndex).Xmax = cenx + dy / 2
-                axisbox(TabControl1.SelectedIndex).Xmin = cenx - dy / 2
+                axisbox(TabControl1.SelectedIndex).Xmax = cenx + newSpanX / 2
+                axisbox(TabControl1.SelectedIndex).Xmin = cenx - newSpanX / 2
                 If sender.Logplot = True Then
-                    clx = Math.Log10((sender.WYmax / sender.WYmin))
+                    spanY = Math.Log10((sender.WYmax / sender.WYmin))
                     ' Same rule in decades for a log axis. Example: a view from 1 to 1000 (3
                     ' decades) and a box from 10 to 100 (1 decade) give 9 decades centred on
                     ' 10^1.5, that is 10^-3 to 10^6.
-                    cly = clx / Math.Abs(Math.Log10(starty) - Math.Log10(currenty)) * clx
+                    newSpanY = spanY / Math.Abs(Math.Log10(starty) - Math.Log10(currenty)) * spanY
                     ceny = (Math.Log10(starty) + Math.Log10(currenty)) / 2
-                    axisbox(TabControl1.SelectedIndex).Ymax = 10 ^ (ceny + cly / 2)
-                    axisbox(TabControl1.SelectedIndex).Ymin = 10 ^ (ceny - cly / 2)
+                    axisbox(TabControl1.SelectedIndex).Ymax = 10 ^ (ceny + newSpanY / 2)
+                    axisbox(TabControl1.SelectedIndex).Ymin = 10 ^ (ceny - newSpanY / 2)
                 Else
-                    clx = sender.WYmax - sender.WYmin
-                    cly = clx / Math.Abs(starty - currenty) * clx
+                    spanY = sender.WYmax - sender.WYmin
+                    newSpanY = spanY / Math.Abs(starty - currenty) * spanY
                     ceny = (starty + currenty) / 2
-                    axisbox(TabControl1.SelectedIndex).Ymax = ceny + cly / 2
-                    axisbox(TabControl1.SelectedIndex).Ymin = ceny - cly / 2
+                    axisbox(TabControl1.SelectedIndex).Ymax = ceny + newSpanY / 2
+                    axisbox(TabControl1.SelectedIndex).Ymin = ceny - newSpanY / 2
                 End If
                 Call axisboxChange()
             Else
@@ -97,7 +96,7 @@ Partial Public Class Form1
         ' The drag start is cleared for every other outcome as well.
         mouseStart = New Point
     End Sub
-    Private Sub GMouseScUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel, TreeView1.MouseWheel, graph0.MouseWheel, graph1.MouseWheel, graph2.MouseWheel, graph3.MouseWheel, graph4.MouseWheel, graph5.MouseWheel
+    Private Sub GMouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel, TreeView1.MouseWheel, graph0.MouseWheel, graph1.MouseWheel, graph2.MouseWheel, graph3.MouseWheel, graph4.MouseWheel, graph5.MouseWheel
         Dim startx As Double = graph(TabControl1.SelectedIndex).XP2W(e.Location.X)
         Dim starty As Double = graph(TabControl1.SelectedIndex).YP2W(e.Location.Y)
         ' Wheel forward passes a factor below 1, wheel back one above 1, together with the
@@ -201,7 +200,7 @@ Partial Public Class Form1
         calccpos = value
     End Function
 
-    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Up
                 ' Log axes pan by a factor, linear ones by a fraction of the span. Example with
@@ -339,7 +338,6 @@ Partial Public Class Form1
 
     Private Sub ContextMenuStrip2_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
         Dim index As Integer = TabControl1.SelectedIndex
-        Dim uname As String = Nothing
         ' Plot commands need at least one dataset in this tab's order; slot 0 does not count.
         If Plotorder(index).GetUpperBound(0) > 0 Then
             Context2ZoomIn.Enabled = True

@@ -383,7 +383,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonSetting.Click, ToolStripSetting.Click
+    Private Sub Settings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSButtonSetting.Click, ToolStripSetting.Click
         Dialog2.StartPosition = FormStartPosition.Manual
         ' Centres the dialog on this form. Example: form width 800 and dialog width 400 put it 200
         ' right of the form's left edge.

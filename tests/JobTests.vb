@@ -151,7 +151,7 @@ Public Class JobTests
             h.Form.TSButtonPos2.Checked = True
             h.CallPrivate("GMouseDown", g, New MouseEventArgs(MouseButtons.Left, 1, g.XW2P(1.02), g.YW2P(0.0), 0))
             Assert.Equal("(1, " & Module1.Data(1).TDData.intensity(10) & ")", h.Form.StatusLabel1.Text)
-            h.CallPrivate("Form1_KeyPress", h.Form, New KeyEventArgs(Keys.Right))
+            h.CallPrivate("Form1_KeyDown", h.Form, New KeyEventArgs(Keys.Right))
             Assert.Equal(1.1, g.cursorx, 9)
             Assert.Equal(Module1.Data(1).TDData.intensity(11), g.cursory)
         End Using

@@ -41,11 +41,11 @@ Public Class ViewTests
             h.Form.TSButtonZoomBack.PerformClick()
             Assert.Equal(all, New Double() {g.WXmin, g.WXmax, g.WYmin, g.WYmax})
             ' The wheel zooms about the pointer, the arrows pan by the offset step.
-            h.CallPrivate("GMouseScUp", g, New MouseEventArgs(MouseButtons.None, 0, g.XW2P(all(0)), g.YW2P(all(2)), 120))
+            h.CallPrivate("GMouseWheel", g, New MouseEventArgs(MouseButtons.None, 0, g.XW2P(all(0)), g.YW2P(all(2)), 120))
             Assert.Equal(all(0), g.WXmin, 6)
             Assert.Equal(all(0) + (all(1) - all(0)) * 0.95, g.WXmax, 6)
             Dim span As Double = g.WXmax - g.WXmin
-            h.CallPrivate("Form1_KeyPress", h.Form, New KeyEventArgs(Keys.Left))
+            h.CallPrivate("Form1_KeyDown", h.Form, New KeyEventArgs(Keys.Left))
             Assert.Equal(all(0) + span * 0.05, g.WXmin, 6)
             ' Dragging with the hand moves the view against the pointer.
             Dim left As Double = g.WXmin
