@@ -2,7 +2,6 @@ Option Strict On
 Option Explicit On
 Imports System.IO
 Imports System.Text
-Imports System.Runtime.InteropServices
 Imports System.Globalization
 
 Partial Public Class Form1

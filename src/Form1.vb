@@ -206,7 +206,6 @@ Partial Public Class Form1
     ''' to graph5. Each slot is Nothing until set.
     ''' </summary>
     Dim Group(5) As GroupBox
-    Dim ContextMenu1 As ContextMenuStrip
     ''' <summary>
     ''' Eight slots, 0 to 7, the same count as the Context1C1 to Context1C8 menu items. Each slot is
     ''' Nothing until a Bitmap is stored.

@@ -1,8 +1,6 @@
 Option Strict Off
 
 Imports System
-Imports System.Reflection
-Imports Microsoft.Win32
 Imports System.Windows.Forms
 
 Module Module1

@@ -26,7 +26,6 @@ Public Class Plot
     Private xmin As Double, xmax As Double, ymin As Double, ymax As Double, cx As Double, cy As Double
     Private ofstX1 As Integer, ofstX2 As Integer, ofstY1 As Integer, ofstY2 As Integer
     Private framewidth As Integer, linewidth As Integer, gridwidth As Integer
-    Private tifontsize As Integer, labelfontsize As Integer, lxfontsize As Integer, lyfontsize As Integer
     Private ticksize As Integer, tickwidth As Integer
     Private title As String, xtitle As String, ytitle As String
     Private datasrc As Integer = -1, pno As Integer = 0
