@@ -303,20 +303,20 @@ Partial Public Class Form1
                     End If
                 Next
 
-                Dim nknode = _
+                Dim nNode = _
                     New TreeNode("n", 12, 12)
-                Dim kknode = _
+                Dim kNode = _
                     New TreeNode("k", 13, 13)
-                nknode.ForeColor = NodeColor(Data(datano).Color)
-                kknode.ForeColor = NodeColor(Data(datano).Color)
-                nknode.Tag = datano
-                kknode.Tag = datano
-                nknode.ContextMenuStrip = ContextMenuStrip1
-                kknode.ContextMenuStrip = ContextMenuStrip1
-                TreeView1.Nodes(Data(datano).NodeNo).Nodes.Add(nknode)
-                TreeView1.Nodes(Data(datano).NodeNo).Nodes.Add(kknode)
+                nNode.ForeColor = NodeColor(Data(datano).Color)
+                kNode.ForeColor = NodeColor(Data(datano).Color)
+                nNode.Tag = datano
+                kNode.Tag = datano
+                nNode.ContextMenuStrip = ContextMenuStrip1
+                kNode.ContextMenuStrip = ContextMenuStrip1
+                TreeView1.Nodes(Data(datano).NodeNo).Nodes.Add(nNode)
+                TreeView1.Nodes(Data(datano).NodeNo).Nodes.Add(kNode)
 
-                TreeView1.SelectedNode = nknode
+                TreeView1.SelectedNode = nNode
 
         End Select
 

@@ -361,7 +361,7 @@ Partial Public Class Form1
         Cursor.Current = Cursors.WaitCursor
         Dim result As DialogResult
 
-        Dim AddAFlag As Boolean = False
+        Dim anyAdded As Boolean = False
         If (Filelist.GetUpperBound(0) > 0) Then
             If (My.Settings.MultiLoad_Diag) Then
                 Dialog1.StartPosition = FormStartPosition.Manual
@@ -378,7 +378,7 @@ Partial Public Class Form1
                         TreeView_AddItem(Data.GetUpperBound(0), 0)
                         ReDim Preserve Plotorder(0)(Plotorder(0).GetUpperBound(0) + 1)
                         Plotorder(0)(Plotorder(0).GetUpperBound(0)) = Data.GetUpperBound(0)
-                        AddAFlag = True
+                        anyAdded = True
                     End If
                 Else
                     Using dialog As New WaitDialog
@@ -412,7 +412,7 @@ Partial Public Class Form1
                                     TreeView_AddItem(Data.GetUpperBound(0), 0)
                                     ReDim Preserve Plotorder(0)(Plotorder(0).GetUpperBound(0) + 1)
                                     Plotorder(0)(Plotorder(0).GetUpperBound(0)) = Data.GetUpperBound(0)
-                                    AddAFlag = True
+                                    anyAdded = True
                                 End If
                                 If (.IsAborting) Then
                                     Exit For
@@ -442,10 +442,10 @@ Partial Public Class Form1
                 TreeView_AddItem(Data.GetUpperBound(0), 0)
                 ReDim Preserve Plotorder(0)(Plotorder(0).GetUpperBound(0) + 1)
                 Plotorder(0)(Plotorder(0).GetUpperBound(0)) = Data.GetUpperBound(0)
-                AddAFlag = True
+                anyAdded = True
             End If
         End If
-        If AddAFlag = True Then
+        If anyAdded = True Then
             TabControl1.SelectedTab = TabPage1
             TabControl1_Change(Nothing, Nothing)
             Show_all(Nothing, Nothing)
